@@ -1,0 +1,3 @@
+Public Class fBackupDB
+    Inherits System.Windows.Forms.Form
+End Class

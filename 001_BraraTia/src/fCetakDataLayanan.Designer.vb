@@ -1,0 +1,50 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class fCetakDataLayanan
+    Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.CrDaftarLayanan = New CrystalDecisions.Windows.Forms.CrystalReportViewer()
+        Me.SuspendLayout()
+        '
+        'CrDaftarLayanan
+        '
+        Me.CrDaftarLayanan.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.CrDaftarLayanan.Location = New System.Drawing.Point(0, 0)
+        Me.CrDaftarLayanan.Name = "CrDaftarLayanan"
+        Me.CrDaftarLayanan.Size = New System.Drawing.Size(784, 461)
+        Me.CrDaftarLayanan.TabIndex = 0
+        '
+        'fCetakDataLayanan
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.ClientSize = New System.Drawing.Size(784, 461)
+        Me.Controls.Add(Me.CrDaftarLayanan)
+        Me.Name = "fCetakDataLayanan"
+        Me.Text = "Cetak Daftar Layanan"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+    Friend WithEvents CrDaftarLayanan As CrystalDecisions.Windows.Forms.CrystalReportViewer
+End Class

@@ -1,0 +1,3 @@
+Public Class fCetakDataLayanan
+
+End Class

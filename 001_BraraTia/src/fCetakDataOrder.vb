@@ -1,0 +1,3 @@
+Public Class fCetakDataOrder
+
+End Class

@@ -1,0 +1,3 @@
+Public Class fCetakDataPelanggan
+
+End Class

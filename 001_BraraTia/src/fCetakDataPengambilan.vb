@@ -1,0 +1,3 @@
+Public Class fCetakDataPengambilan
+
+End Class

@@ -1,0 +1,3 @@
+Public Class fDaftarOrder
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class fKategori
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class fKustomer
+    Inherits System.Windows.Forms.Form
+End Class

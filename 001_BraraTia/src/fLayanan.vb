@@ -1,0 +1,3 @@
+Public Class fLayanan
+    Inherits System.Windows.Forms.Form
+End Class

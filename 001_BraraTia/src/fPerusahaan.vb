@@ -1,0 +1,3 @@
+Public Class fPerusahaan
+    Inherits System.Windows.Forms.Form
+End Class

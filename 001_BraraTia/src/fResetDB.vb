@@ -1,0 +1,3 @@
+Public Class fResetDB
+    Inherits System.Windows.Forms.Form
+End Class

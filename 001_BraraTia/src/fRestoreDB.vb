@@ -1,0 +1,3 @@
+Public Class fRestoreDB
+    Inherits System.Windows.Forms.Form
+End Class

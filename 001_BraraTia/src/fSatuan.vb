@@ -1,0 +1,3 @@
+Public Class fSatuan
+    Inherits System.Windows.Forms.Form
+End Class

@@ -1,0 +1,3 @@
+Public Class fSettingDB
+    Inherits System.Windows.Forms.Form
+End Class

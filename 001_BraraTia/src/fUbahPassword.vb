@@ -1,0 +1,3 @@
+Public Class fUbahPassword
+    Inherits System.Windows.Forms.Form
+End Class
