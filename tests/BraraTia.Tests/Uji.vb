@@ -50,6 +50,11 @@ Public MustInherit Class Uji
         Return Hasil
     End Function
 
+    ''' <summary>The rows of a query, each as its values joined by |.</summary>
+    Protected Function Baris(ByVal Perintah As String) As String()
+        Return SQL(Perintah).Select(Function(r) String.Join("|", r)).ToArray()
+    End Function
+
     ''' <summary>An active user holding the given access names.</summary>
     Protected Sub Pengguna(ByVal Nama As String, ByVal Password As String, ByVal ParamArray Akses() As String)
         SQL("insert into pengguna (nm_user, password, status) values ('" & Nama & "', '" & Password & "', 'aktif')")
