@@ -2,6 +2,8 @@ Imports System.Reflection
 Imports System.Threading
 Imports Mono.Data.Sqlite
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Base of the tests: each test runs on the one UI thread, on its own fresh database, with the
 ''' program's default form instances new; the dialogs and message boxes it opens are answered in
