@@ -57,6 +57,14 @@ Public MustInherit Class Uji
         Return SQL(Perintah).Select(Function(r) String.Join("|", r)).ToArray()
     End Function
 
+    ''' <summary>Categories, units, two services, two customers and the company.</summary>
+    Protected Sub DataContoh()
+        SQL("insert into kategori (nm_kategori) values ('Kiloan'); insert into satuan (nm_satuan) values ('kg'); insert into satuan (nm_satuan) values ('pcs');" &
+            "insert into layanan (nm_layanan, keterangan, id_kategori, id_satuan, harga_jual) values ('Cuci', '', 1, 1, 7000), ('Setrika', '', 1, 2, 5000);" &
+            "insert into customer (nm_customer, alamat) values ('Ani', 'Jl. Mawar'), ('Budi', 'Jl. Melati');" &
+            "insert into perusahaan (nm_perusahaan, alamat, telepon) values ('Laundry Bersih', 'Jl. Sukajadi 5', '022-123')")
+    End Sub
+
     ''' <summary>An active user holding the given access names.</summary>
     Protected Sub Pengguna(ByVal Nama As String, ByVal Password As String, ByVal ParamArray Akses() As String)
         SQL("insert into pengguna (nm_user, password, status) values ('" & Nama & "', '" & Password & "', 'aktif')")

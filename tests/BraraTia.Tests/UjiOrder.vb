@@ -3,10 +3,7 @@ Public Class UjiOrder
     Inherits Uji
 
     Public Sub New()
-        SQL("insert into kategori (nm_kategori) values ('Kiloan'); insert into satuan (nm_satuan) values ('kg'); insert into satuan (nm_satuan) values ('pcs');" &
-            "insert into layanan (nm_layanan, keterangan, id_kategori, id_satuan, harga_jual) values ('Cuci', '', 1, 1, 7000), ('Setrika', '', 1, 2, 5000);" &
-            "insert into customer (nm_customer, alamat) values ('Ani', 'Jl. Mawar'), ('Budi', 'Jl. Melati');" &
-            "insert into perusahaan (nm_perusahaan, alamat, telepon) values ('Laundry Bersih', 'Jl. Sukajadi 5', '022-123')")
+        DataContoh()
     End Sub
 
     <Fact>

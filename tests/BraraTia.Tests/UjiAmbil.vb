@@ -1,0 +1,58 @@
+''' <summary>Job 10: an order picked in fDaftarOrder, paid in full, saved and its receipt printed.</summary>
+Public Class UjiAmbil
+    Inherits Uji
+
+    Public Sub New()
+        DataContoh()
+        SQL("insert into tOrder (no_order, tgl_order, jam_order, id_customer, id_user, total_harga, total_bayar, status_ambil) values " &
+            "('ORD-1', '2026-12-14 00:00:00', '1899-12-30 09:15:00', 2, 1, 31000, 10000, 'Belum'), ('ORD-2', '2026-12-14 00:00:00', '1899-12-30 10:00:00', 1, 1, 7000, 7000, 'Sudah Ambil');" &
+            "insert into detail_order (id_order, id_layanan, qty, harga_satuan) values (1, 1, 3, 7000), (1, 2, 2, 5000), (2, 1, 1, 7000)")
+    End Sub
+
+    <Fact>
+    Public Sub PengambilanDibayarLunasDisimpanDicetakDanTampilDiLaporan()
+        Pengguna("kasir", "a", "Data Pengambilan", "Report Daftar Pengambilan")
+        Jalankan(Sub()
+                     Mulai("kasir", "a")
+                     Forms.fUtama.tAmbil.PerformClick()
+                     Dim f As fAmbil = Forms.fAmbil
+                     Jawab(DialogResult.OK)
+                     f.Button7.PerformClick()
+
+                     Dialog(Of fDaftarOrder)(Sub(d)
+                                                 Assert.Equal({"ORD-1"}, d.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                                                 PilihBaris(d.ListView1, "ORD-1", "OnDoubleClick")
+                                             End Sub)
+                     f.Button8.PerformClick()
+                     Assert.Equal({"ORD-1", "Budi", "31000", "Rp. 31,000,-"}, {f.TextBox1.Text, f.TextBox9.Text, f.TextBox3.Text, f.Label11.Text})
+                     Assert.Equal({"Cuci", "Setrika"}, f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+
+                     f.TextBox4.Text = "30000"
+                     Enter(f.TextBox4)
+                     Assert.Equal("1,000", f.TextBox5.Text)
+                     Jawab(DialogResult.OK)
+                     f.Button7.PerformClick()
+                     f.TextBox4.Text = "35000"
+                     Enter(f.TextBox4)
+                     Assert.Equal("4,000", f.TextBox10.Text)
+                     Jawab(DialogResult.Yes)
+                     f.Button7.PerformClick()
+                     Assert.Equal("Nomer Nota Order tidak boleh kosong! Klik dahulu pada DAFTAR ORDER", Pesan(0))
+                     Assert.StartsWith("TOTAL BAYAR tidak boleh lebih kecil dari TOTAL TAGIHAN", Pesan(1))
+                     Assert.StartsWith("Nomer Order ORD-1 apakah SUDAH LUNAS", Pesan(2))
+                     Assert.Equal("", f.TextBox1.Text)
+
+                     Forms.fUtama.mLapAmbil.PerformClick()
+                     Dim Baris As ListViewItem = Forms.fRptDaftarAmbil.ListView1.Items(0)
+                     Assert.Equal({"ORD-1", "14/12/2026", "09:15:00", "Budi", "kasir", "31,000"}, {0, 1, 2, 6, 8, 9}.Select(Function(i) Baris.SubItems(i).Text))
+                 End Sub)
+        Dim Nota As String() = Cetakan.ToString().Split({vbLf, vbCrLf}, StringSplitOptions.None)
+        For Each Baris As String In {"Laundry Bersih", "       Nota Pengambilan       ", "No. Order : ORD-1", "Pelanggan : Budi", "Kasir     : kasir",
+                                     "         3 kg x 7,000 = 21,000", "        2 pcs x 5,000 = 10,000",
+                                     "Total Tagihan :      Rp.31,000", "Sudah Bayar   :      Rp.35,000", "Kurang Bayar  :           Rp.0", "Kembali       :       Rp.4,000"}
+            Assert.Contains(Baris, Nota)
+        Next
+        Assert.Equal({"35000|Sudah Ambil", "7000|Sudah Ambil"}, Baris("select total_bayar, status_ambil from tOrder"))
+        Assert.Equal({"ORD-1|1|1"}, Baris("select no_nota, id_order, id_user from t_ambil"))
+    End Sub
+End Class
