@@ -6,15 +6,17 @@ Module ModulKoneksi
     Public AksesMenu As String = ""
     Public FormAktif As String = ""
 
-    ''' <summary>
-    ''' db.txt, next to the program, holds the path of the database; a relative path is taken from
-    ''' the program's folder.
-    ''' </summary>
+    ''' <summary>db.txt, next to the program, holds the path of the database.</summary>
+    Public ReadOnly FileDbTxt As String = IO.Path.Combine(IO.Path.GetDirectoryName(GetType(ModulKoneksi).Assembly.Location), "db.txt")
+
+    ''' <summary>The database file named in db.txt; a relative path is taken from the program's folder.</summary>
+    Public Function PathDatabase() As String
+        Return IO.Path.Combine(IO.Path.GetDirectoryName(FileDbTxt), IO.File.ReadAllText(FileDbTxt).Trim())
+    End Function
+
     Public Sub Koneksi()
-        Dim Folder As String = IO.Path.GetDirectoryName(GetType(ModulKoneksi).Assembly.Location)
-        Dim PathDB As String = Trim(IO.File.ReadAllText(IO.Path.Combine(Folder, "db.txt")))
         cn = New ADODB.Connection
-        cn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & IO.Path.Combine(Folder, PathDB))
+        cn.Open("Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & PathDatabase())
     End Sub
 
     Public Sub PutusKoneksi()

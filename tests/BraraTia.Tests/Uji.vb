@@ -144,6 +144,16 @@ Public MustInherit Class Uji
             End Sub))
     End Sub
 
+    ''' <summary>Queues the path typed into the next open or save dialog, then its Open or Save.</summary>
+    Protected Sub PilihFile(ByVal Path As String)
+        Jawaban.Enqueue(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(
+            Function(f) f.GetType().Name = "DialogForm",
+            Sub(f)
+                f.Controls.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso Not c.Text.Contains("*")).Text = Path
+                f.Controls.OfType(Of Button).First(Function(b) b.Text = "Save" OrElse b.Text = "Open").PerformClick()
+            End Sub))
+    End Sub
+
     ''' <summary>The dialog on top gets the next answer when it is the one that answer is for.</summary>
     Private Sub Jam_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Jam.Tick
         Dim Atas As Form = Nothing
@@ -209,6 +219,8 @@ Public MustInherit Class Uji
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        IO.File.Delete(PathDB)
+        For Each File As String In IO.Directory.GetFiles(IO.Path.GetTempPath(), IO.Path.GetFileName(PathDB) & "*")
+            IO.File.Delete(File)
+        Next
     End Sub
 End Class
