@@ -160,7 +160,6 @@ Public MustInherit Class Uji
         For Each f As Form In Application.OpenForms
             If f.Visible AndAlso f.Modal Then Atas = f
         Next
-        If Environment.GetEnvironmentVariable("UJI_DEBUG") <> "" Then Console.Error.WriteLine("tick " & If(Atas?.GetType().Name, "-") & " sibuk=" & Sibuk.Count & " q=" & Jawaban.Count & " open=" & String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(x) x.GetType().Name & ":" & x.Visible & x.Modal)))
         If Atas Is Nothing OrElse Sibuk.Contains(Atas) Then Tunggu = 0 : Exit Sub
         If Jawaban.Count > 0 AndAlso Jawaban.Peek().Key(Atas) Then
             Dim Aksi As Action(Of Form) = Jawaban.Dequeue().Value
