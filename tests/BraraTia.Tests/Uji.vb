@@ -65,6 +65,13 @@ Public MustInherit Class Uji
             "insert into perusahaan (nm_perusahaan, alamat, telepon) values ('Laundry Bersih', 'Jl. Sukajadi 5', '022-123')")
     End Sub
 
+    ''' <summary>Order ORD-1 of Budi, with two services, still to collect; ORD-2 of Ani collected.</summary>
+    Protected Sub DataOrder()
+        SQL("insert into tOrder (no_order, tgl_order, jam_order, id_customer, id_user, total_harga, total_bayar, status_ambil) values " &
+            "('ORD-1', '2026-12-14 00:00:00', '1899-12-30 09:15:00', 2, 1, 31000, 10000, 'Belum'), ('ORD-2', '2026-12-14 00:00:00', '1899-12-30 10:00:00', 1, 1, 7000, 7000, 'Sudah Ambil');" &
+            "insert into detail_order (id_order, id_layanan, qty, harga_satuan) values (1, 1, 3, 7000), (1, 2, 2, 5000), (2, 1, 1, 7000)")
+    End Sub
+
     ''' <summary>An active user holding the given access names.</summary>
     Protected Sub Pengguna(ByVal Nama As String, ByVal Password As String, ByVal ParamArray Akses() As String)
         SQL("insert into pengguna (nm_user, password, status) values ('" & Nama & "', '" & Password & "', 'aktif')")

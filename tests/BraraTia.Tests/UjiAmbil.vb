@@ -4,9 +4,7 @@ Public Class UjiAmbil
 
     Public Sub New()
         DataContoh()
-        SQL("insert into tOrder (no_order, tgl_order, jam_order, id_customer, id_user, total_harga, total_bayar, status_ambil) values " &
-            "('ORD-1', '2026-12-14 00:00:00', '1899-12-30 09:15:00', 2, 1, 31000, 10000, 'Belum'), ('ORD-2', '2026-12-14 00:00:00', '1899-12-30 10:00:00', 1, 1, 7000, 7000, 'Sudah Ambil');" &
-            "insert into detail_order (id_order, id_layanan, qty, harga_satuan) values (1, 1, 3, 7000), (1, 2, 2, 5000), (2, 1, 1, 7000)")
+        DataOrder()
     End Sub
 
     <Fact>
