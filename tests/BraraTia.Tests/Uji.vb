@@ -228,5 +228,8 @@ Public MustInherit Class Uji
         For Each File As String In IO.Directory.GetFiles(IO.Path.GetTempPath(), IO.Path.GetFileName(PathDB) & "*")
             IO.File.Delete(File)
         Next
+        For Each Folder As String In IO.Directory.GetDirectories(IO.Path.GetTempPath(), IO.Path.GetFileName(PathDB) & "*")
+            IO.Directory.Delete(Folder, True)
+        Next
     End Sub
 End Class

@@ -1,0 +1,3 @@
+Public Class fProses2
+
+End Class

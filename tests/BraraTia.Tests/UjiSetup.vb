@@ -1,0 +1,40 @@
+''' <summary>Job 23: the installer copies the package, makes the shortcuts, and Selesai closes it.</summary>
+Public Class UjiSetup
+    Inherits Uji
+
+    <Fact>
+    Public Sub SetupMenyalinPaketDanMembuatShortcut()
+        Dim Kerja As String = PathDB & ".setup"
+        IO.Directory.CreateDirectory(IO.Path.Combine(Kerja, "Paket Install"))
+        For Each File As String In {"BraraTia.exe", "db.txt", "BraraTia.mdb", "ADODB.dll", "BraraTia.pdb"}
+            IO.File.WriteAllText(IO.Path.Combine(Kerja, "Paket Install", File), File)
+        Next
+        Dim Asal As String = Environment.CurrentDirectory
+        Environment.CurrentDirectory = Kerja
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", IO.Path.Combine(Kerja, "Desktop"))
+        Try
+            Jalankan(Sub()
+                         Dim f As WindowsApplication1.fSetup = WindowsApplication1.My.MyProject.Forms.fSetup
+                         f.Show()
+                         f.Button1.PerformClick()
+                         Assert.False(f.Button1.Enabled)
+                         Dim Batas As Date = Now.AddSeconds(60)
+                         Do Until f.Button1.Text = "Selesai" OrElse Now > Batas
+                             Application.DoEvents()
+                             Threading.Thread.Sleep(10)
+                         Loop
+                         Assert.Equal("100%", f.Label3.Text)
+                         f.Button1.PerformClick()
+                         Assert.False(f.Visible)
+                     End Sub)
+        Finally
+            Environment.CurrentDirectory = Asal
+        End Try
+        Dim Target As String = IO.Path.Combine(Kerja, "C:", "Program Files", "Norrara Laundry")
+        Assert.Equal({"ADODB.dll", "BraraTia.exe", "BraraTia.mdb", "db.txt"}, IO.Directory.GetFiles(Target).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(n) n, StringComparer.Ordinal))
+        Assert.Equal("BraraTia.mdb", IO.File.ReadAllText(IO.Path.Combine(Target, "BraraTia.mdb")))
+        For Each Shortcut As String In {IO.Path.Combine(Kerja, "Desktop"), IO.Path.Combine(Kerja, "C:", "ProgramData", "Microsoft", "Windows", "Start Menu", "Programs")}
+            Assert.Contains("C:\Program Files\Norrara Laundry\BraraTia.exe", IO.File.ReadAllText(IO.Path.Combine(Shortcut, "Norrara Laundry 2.0.lnk")))
+        Next
+    End Sub
+End Class
