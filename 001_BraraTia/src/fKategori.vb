@@ -1,12 +1,16 @@
+''' <summary>
+''' Lists, adds, changes and deletes the names of one table; fSatuan inherits it for satuan.
+''' </summary>
 Public Class fKategori
+    Protected Tabel As String = "kategori", Judul As String = "Kategori"
     Private idKategori As Integer
 
     Private Sub fKategori_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         With ListView1.Columns
             .Clear()
-            .Add("Nama Kategori", 300)
+            .Add("Nama " & Judul, 300)
             ' Zero width hides the id, which a click on the row reads back from SubItems(1).
-            .Add("Id Kategori", 0)
+            .Add("Id " & Judul, 0)
         End With
         Call IsiDaftar()
     End Sub
@@ -17,7 +21,7 @@ Public Class fKategori
         TextBox1.Text = ""
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("Select * From kategori Order By id_kategori asc", cn, 3, 3)
+        rs.Open("Select * From " & Tabel & " Order By id_" & Tabel & " asc", cn, 3, 3)
         Do While Not rs.EOF
             With ListView1.Items
                 .Add(rs.Fields(1).Value, 0)
@@ -40,7 +44,7 @@ Public Class fKategori
 
     Private Function Terisi() As Boolean
         If Trim(TextBox1.Text) <> "" Then Return True
-        MsgBox("Nama Kategori tidak boleh kosong!", MsgBoxStyle.Exclamation, "Perhatian!")
+        MsgBox("Nama " & Judul & " tidak boleh kosong!", MsgBoxStyle.Exclamation, "Perhatian!")
         TextBox1.Focus()
         Return False
     End Function
@@ -50,7 +54,7 @@ Public Class fKategori
         If idKategori = 0 Then MsgBox("Pilih dulu datanya pada daftar!", MsgBoxStyle.Information, "Informasi") : Return False
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select * From kategori Where id_kategori=?", idKategori), , 3, 3)
+        rs.Open(Perintah("Select * From " & Tabel & " Where id_" & Tabel & "=?", idKategori), , 3, 3)
         Return True
     End Function
 
@@ -58,7 +62,7 @@ Public Class fKategori
         If Not Terisi() Then Exit Sub
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("Select * From kategori", cn, 3, 3)
+        rs.Open("Select * From " & Tabel, cn, 3, 3)
         rs.AddNew()
         rs.Fields(1).Value = Trim(TextBox1.Text)
         rs.Update()
