@@ -109,4 +109,37 @@ Public Class UjiLogin
                      Assert.Equal({"Anda belum login. Silahkan login terlebih dahulu!", "Anda tidak mempunyai hak akses ke menu Report Daftar Layanan!"}, Pesan)
                  End Sub)
     End Sub
+    <Fact>
+    Public Sub TambahUserMenolakNamaKosongPasswordBedaDanNamaAdaLaluAksesTerbaca()
+        Pengguna("admin", "a", "User Management", "Data Order")
+        Jalankan(Sub()
+                     Mulai("admin", "a")
+                     Dialog(Of fPengguna)(Sub(f)
+                                              f.Button3.PerformClick()
+                                              Assert.Equal({"admin", "budi"}, f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                                              PilihBaris(f.ListView1, "admin")
+                                              f.Button5.PerformClick()
+                                              f.Button1.PerformClick()
+                                          End Sub)
+                     Dialog(Of fTambahUser)(Sub(t)
+                                                t.Button1.PerformClick()
+                                                t.TextBox1.Text = "admin" : t.TextBox2.Text = "x" : t.TextBox3.Text = "y"
+                                                t.Button1.PerformClick()
+                                                t.TextBox3.Text = "x"
+                                                t.Button1.PerformClick()
+                                                t.TextBox1.Text = "budi"
+                                                t.Button1.PerformClick()
+                                            End Sub)
+                     Jawab(DialogResult.OK)
+                     Jawab(DialogResult.OK)
+                     Jawab(DialogResult.OK)
+                     Dialog(Of fAksesUser)(Sub(a)
+                                               Assert.Equal({"Data Order", "User Management"}, a.CheckedListBox1.CheckedItems.Cast(Of String))
+                                               a.Button2.PerformClick()
+                                           End Sub)
+                     Forms.fUtama.mUser.PerformClick()
+                     Assert.Equal({"Nama pengguna tidak boleh kosong!", "Password tidak sama!", "Nama pengguna admin sudah ada!"}, Pesan)
+                 End Sub)
+        Assert.Equal({"admin|a|aktif", "budi|x|aktif"}, Baris("select nm_user, password, status from pengguna"))
+    End Sub
 End Class
