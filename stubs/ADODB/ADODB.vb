@@ -23,8 +23,6 @@ Namespace ADODB
 
     Public Enum DataTypeEnum
         adInteger = 3
-        adDouble = 5
-        adDate = 7
         adVarChar = 200
         adVarWChar = 202
     End Enum
@@ -101,10 +99,9 @@ Namespace ADODB
             Me.Rs = Rs
         End Sub
 
-        Default Public ReadOnly Property Item(ByVal Index As Object) As Field
+        Default Public ReadOnly Property Item(ByVal Index As Integer) As Field
             Get
-                If TypeOf Index Is String Then Return New Field(Rs, Rs.Names.FindIndex(Function(n) String.Equals(n, CStr(Index), StringComparison.OrdinalIgnoreCase)))
-                Return New Field(Rs, CInt(Index))
+                Return New Field(Rs, Index)
             End Get
         End Property
     End Class
@@ -116,7 +113,7 @@ Namespace ADODB
     Public Class Recordset
         Private Con As Connection
         Private Table As String
-        Friend ReadOnly Names As New List(Of String)
+        Private ReadOnly Names As New List(Of String)
         Private ReadOnly Types As New List(Of String)
         Private ReadOnly Rows As New List(Of Object())
         Private ReadOnly Dirty As New SortedSet(Of Integer)
@@ -162,7 +159,7 @@ Namespace ADODB
             End Get
         End Property
 
-        Default Public ReadOnly Property Item(ByVal Index As Object) As Field
+        Default Public ReadOnly Property Item(ByVal Index As Integer) As Field
             Get
                 Return Fields(Index)
             End Get
