@@ -122,6 +122,7 @@ Partial Class fKustomer
         'ListView1
         '
         Me.ListView1.BackColor = System.Drawing.Color.Azure
+        Me.ListView1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ListView1.Location = New System.Drawing.Point(12, 94)
         Me.ListView1.Name = "ListView1"
         Me.ListView1.Size = New System.Drawing.Size(760, 326)
@@ -134,6 +135,7 @@ Partial Class fKustomer
         '
         'Button1
         '
+        Me.Button1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Button1.Location = New System.Drawing.Point(434, 428)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(80, 25)
@@ -143,6 +145,7 @@ Partial Class fKustomer
         '
         'Button2
         '
+        Me.Button2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Button2.Location = New System.Drawing.Point(520, 428)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(80, 25)
@@ -152,6 +155,7 @@ Partial Class fKustomer
         '
         'Button3
         '
+        Me.Button3.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Button3.Location = New System.Drawing.Point(606, 428)
         Me.Button3.Name = "Button3"
         Me.Button3.Size = New System.Drawing.Size(80, 25)
@@ -161,6 +165,7 @@ Partial Class fKustomer
         '
         'Button4
         '
+        Me.Button4.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Button4.Location = New System.Drawing.Point(692, 428)
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(80, 25)
@@ -190,6 +195,7 @@ Partial Class fKustomer
         Me.Controls.Add(Me.Label1)
         Me.Name = "fKustomer"
         Me.Text = "Data Pelanggan"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

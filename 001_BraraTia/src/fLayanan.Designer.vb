@@ -125,6 +125,7 @@ Partial Class fLayanan
         'ListView1
         '
         Me.ListView1.BackColor = System.Drawing.Color.Azure
+        Me.ListView1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) Or System.Windows.Forms.AnchorStyles.Left) Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.ListView1.Location = New System.Drawing.Point(12, 94)
         Me.ListView1.Name = "ListView1"
         Me.ListView1.Size = New System.Drawing.Size(760, 326)
@@ -137,6 +138,7 @@ Partial Class fLayanan
         '
         'Button1
         '
+        Me.Button1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Button1.Location = New System.Drawing.Point(434, 428)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(80, 25)
@@ -146,6 +148,7 @@ Partial Class fLayanan
         '
         'Button2
         '
+        Me.Button2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Button2.Location = New System.Drawing.Point(520, 428)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(80, 25)
@@ -155,6 +158,7 @@ Partial Class fLayanan
         '
         'Button3
         '
+        Me.Button3.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Button3.Location = New System.Drawing.Point(606, 428)
         Me.Button3.Name = "Button3"
         Me.Button3.Size = New System.Drawing.Size(80, 25)
@@ -164,6 +168,7 @@ Partial Class fLayanan
         '
         'Button4
         '
+        Me.Button4.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.Button4.Location = New System.Drawing.Point(692, 428)
         Me.Button4.Name = "Button4"
         Me.Button4.Size = New System.Drawing.Size(80, 25)
@@ -193,6 +198,7 @@ Partial Class fLayanan
         Me.Controls.Add(Me.Label1)
         Me.Name = "fLayanan"
         Me.Text = "Data Layanan"
+        Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
