@@ -2,7 +2,7 @@ Imports Microsoft.VisualBasic.PowerPacks.Printing.Compatibility
 
 Public Class fOrder
     Public idCustomer As Integer, idLayanan As Integer, idKategori As Integer, idSatuan As Integer, nmKategori As String, nmSatuan As String
-    Private idPerusahaan As Integer, nmPerusahaan As String, alamatPerusahaan As String, teleponPerusahaan As String
+    Private nmPerusahaan As String, alamatPerusahaan As String, teleponPerusahaan As String
     Public total As Double
     ' The ids behind the items of ComboBox1, in the same order.
     Private ReadOnly idLayananPilihan As New List(Of Integer)
@@ -58,7 +58,6 @@ Public Class fOrder
         total = 0
         Label11.Text = "Rp. 0,-"
         ListView1.Items.Clear()
-        idPerusahaan = 0
         nmPerusahaan = ""
         alamatPerusahaan = ""
         teleponPerusahaan = ""
@@ -228,7 +227,6 @@ Public Class fOrder
         If rs(0).Value <> 0 Then
             rs = New ADODB.Recordset
             rs.Open("Select * From perusahaan", cn, 3, 3)
-            idPerusahaan = rs(0).Value
             nmPerusahaan = rs(1).Value
             alamatPerusahaan = rs(2).Value
             teleponPerusahaan = rs(3).Value
