@@ -2,13 +2,12 @@
 Public Class UjiSetup
     Inherits Uji
 
-    <Fact>
-    Public Sub SetupMenyalinPaketDanMembuatShortcut()
-        Dim Kerja As String = PathDB & ".setup"
-        IO.Directory.CreateDirectory(IO.Path.Combine(Kerja, "Paket Install"))
-        For Each File As String In {"BraraTia.exe", "db.txt", "BraraTia.mdb", "ADODB.dll", "BraraTia.pdb"}
-            IO.File.WriteAllText(IO.Path.Combine(Kerja, "Paket Install", File), File)
-        Next
+    Private ReadOnly Kerja As String = PathDB & ".setup"
+
+    ''' <summary>Runs fSetup in the scratch folder from Lanjut until its button reads Selesai, then
+    ''' presses Selesai.</summary>
+    Private Sub Pasang()
+        IO.Directory.CreateDirectory(Kerja)
         Dim Asal As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = Kerja
         Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", IO.Path.Combine(Kerja, "Desktop"))
@@ -30,11 +29,28 @@ Public Class UjiSetup
         Finally
             Environment.CurrentDirectory = Asal
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub SetupMenyalinPaketDanMembuatShortcut()
+        IO.Directory.CreateDirectory(IO.Path.Combine(Kerja, "Paket Install"))
+        For Each File As String In {"BraraTia.exe", "db.txt", "BraraTia.mdb", "ADODB.dll", "BraraTia.pdb"}
+            IO.File.WriteAllText(IO.Path.Combine(Kerja, "Paket Install", File), File)
+        Next
+        Pasang()
         Dim Target As String = IO.Path.Combine(Kerja, "C:", "Program Files", "Norrara Laundry")
         Assert.Equal({"ADODB.dll", "BraraTia.exe", "BraraTia.mdb", "db.txt"}, IO.Directory.GetFiles(Target).Select(Function(p) IO.Path.GetFileName(p)).OrderBy(Function(n) n, StringComparer.Ordinal))
         Assert.Equal("BraraTia.mdb", IO.File.ReadAllText(IO.Path.Combine(Target, "BraraTia.mdb")))
         For Each Shortcut As String In {IO.Path.Combine(Kerja, "Desktop"), IO.Path.Combine(Kerja, "C:", "ProgramData", "Microsoft", "Windows", "Start Menu", "Programs")}
             Assert.Contains("C:\Program Files\Norrara Laundry\BraraTia.exe", IO.File.ReadAllText(IO.Path.Combine(Shortcut, "Norrara Laundry 2.0.lnk")))
         Next
+    End Sub
+
+    <Fact>
+    Public Sub SetupTanpaPaketMemberiPesanLaluSelesai()
+        Jawab(DialogResult.OK)
+        Pasang()
+        Assert.Contains("Paket Install", Pesan(0))
+        Assert.Empty(IO.Directory.GetFiles(IO.Path.Combine(Kerja, "C:", "Program Files", "Norrara Laundry")))
     End Sub
 End Class
