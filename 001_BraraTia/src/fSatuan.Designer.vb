@@ -16,7 +16,6 @@ Partial Class fSatuan
         '
         'fSatuan
         '
-        Me.ClientSize = New System.Drawing.Size(364, 301)
         Me.Name = "fSatuan"
         Me.Text = "Data Satuan"
         Me.ResumeLayout(False)

@@ -2,13 +2,16 @@
 Public Class UjiMaster
     Inherits Uji
 
-    ''' <summary>Kategori and Satuan: an empty name refused, two added, one changed, one deleted.</summary>
+    ''' <summary>Kategori and Satuan: every control whole, an empty name refused, two added, one changed, one deleted.</summary>
     Private Sub UjiNama(Of T As Form)(ByVal Menu As Func(Of fUtama, ToolStripMenuItem), ByVal Akses As String, ByVal Tabel As String)
         Pengguna("admin", "a", Akses)
         Jalankan(Sub()
                      Mulai("admin", "a")
                      Dialog(Of T)(Sub(f)
                                       Dim Teks As TextBox = f.Controls("TextBox1"), Lv As ListView = f.Controls("ListView1")
+                                      For Each c As Control In f.Controls
+                                          Assert.True(f.ClientRectangle.Contains(c.Bounds), c.Name & " is cut off")
+                                      Next
                                       CType(f.Controls("Button1"), Button).PerformClick()
                                       Teks.Text = "Kiloan" : CType(f.Controls("Button1"), Button).PerformClick()
                                       Teks.Text = "Potong" : CType(f.Controls("Button1"), Button).PerformClick()
