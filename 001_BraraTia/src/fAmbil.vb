@@ -195,6 +195,9 @@ Public Class fAmbil
     End Sub
 
     Private Sub Button7_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button7.Click
+        ' The payment is counted again, so a payment typed without Enter or left empty is checked
+        ' and printed as it stands.
+        Call Hitung()
         If TextBox1.Text = "" Then
             MsgBox("Nomer Nota Order tidak boleh kosong! Klik dahulu pada DAFTAR ORDER", MsgBoxStyle.Exclamation, "Perhatian!")
             Button8.Focus()
@@ -212,12 +215,12 @@ Public Class fAmbil
             cmdOrder.Parameters.Append(cmdOrder.CreateParameter("no_order", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, Math.Max(Len(TextBox1.Text), 1), TextBox1.Text))
             rs.Open(cmdOrder, , 3, 3)
             If rs(0).Value <> 0 Then
+                Call PutusKoneksi()
                 If MsgBox("Nomer Order " & TextBox1.Text & " apakah SUDAH LUNAS dan SELESAI untuk diambil? Jika SUDAH silahkah klik YES, jika BELUM klik NO.", MsgBoxStyle.YesNo, "Konfirmasi") = MsgBoxResult.Yes Then
-                    ' The order is updated before the pickup row is saved. The receipt printed at
-                    ' the end of SimpanDataAmbil reads the text boxes and the list, so
-                    ' BersihkanForm has to run after both.
-                    Call EditDataOrder()
-                    Call SimpanDataAmbil()
+                    ' The order is updated before the pickup row is saved, and the pickup is saved
+                    ' only when the order was. The receipt printed at the end of SimpanDataAmbil
+                    ' reads the text boxes and the list, so BersihkanForm has to run after both.
+                    If EditDataOrder() Then Call SimpanDataAmbil()
                     Call BersihkanForm()
                 Else
                     Exit Sub
@@ -250,7 +253,7 @@ Public Class fAmbil
         Call cetak()
     End Sub
 
-    Private Sub EditDataOrder()
+    Private Function EditDataOrder() As Boolean
         If idCustomer = 0 Then
 
             MsgBox("ID Pelanggan belum ada, hubungi programmer!")
@@ -270,8 +273,10 @@ Public Class fAmbil
                 .UpdateBatch()
             End With
             Call PutusKoneksi()
+            Return True
         End If
-    End Sub
+        Return False
+    End Function
 
     Private Sub AmbilDataPerusahaan()
         Call Koneksi()

@@ -218,6 +218,7 @@ Public Class fDaftarPelanggan
         Exit Sub
 
 pesan:
+        Call PutusKoneksi()
         ' Known ADO error numbers get specific messages; any other shows its raw number and
         ' description.
         Select Case Err.Number

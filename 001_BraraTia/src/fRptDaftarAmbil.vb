@@ -103,27 +103,23 @@ Public Class fRptDaftarAmbil
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
                     .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    ' Format returns a string that the Date assignment parses back under the
-                    ' current culture. Only the date part is kept for the day count.
-                    tgl_Order = Format(rs.Fields(2).Value, "dd/MM/yyyy")
+                    ' Only the date part is kept; the time of day comes from jam_order.
+                    tgl_Order = CDate(rs.Fields(2).Value).Date
                     .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                    ' Keeps only the time of day, so the hour count never crosses a date boundary.
+                    ' Only the time of day is used, added to the date below.
                     jam_order = Format(rs.Fields(3).Value, "HH:mm:ss")
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(4).Value, "dd/MM/yyyy"))
-                    tgl_ambil = Format(rs.Fields(4).Value, "dd/MM/yyyy")
+                    tgl_ambil = CDate(rs.Fields(4).Value).Date
                     .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
                     jam_ambil = Format(rs.Fields(5).Value, "HH:mm:ss")
 
-                    ' Days come from the date parts alone and hours from the time parts alone.
-                    ' Minutes come from the two-digit minute fields, with 60 added when the result
-                    ' is negative. Example: order 09:15 and pickup 11:40 on the same day give "0
-                    ' hari, 2 jam, 25 menit."; minutes 10 against 50 give -40, shown as 20.
-                    selisih_hari = DateDiff("d", tgl_Order, tgl_ambil)
-                    selisih_jam = DateDiff("h", jam_order, jam_ambil)
-                    ' Both Format results are strings, so the subtraction relies on late
-                    ' conversion to numbers. The result is stored back as text and compared as a
-                    ' number below.
-                    selisih_menit = Format(jam_ambil, "mm") - Format(jam_order, "mm")
+                    ' The difference is the time elapsed from the order's date and time to the
+                    ' pickup's, split into days, hours and minutes. Example: order 20:50 and pickup
+                    ' 08:30 the next day give "0 hari, 11 jam, 40 menit.".
+                    Dim lama As TimeSpan = tgl_ambil.Add(jam_ambil.TimeOfDay) - tgl_Order.Add(jam_order.TimeOfDay)
+                    selisih_hari = lama.Days
+                    selisih_jam = lama.Hours
+                    selisih_menit = lama.Minutes
                     Dim c As Object
                     If selisih_menit < 0 Then
                         c = 60 + selisih_menit
@@ -291,8 +287,8 @@ Public Class fRptDaftarAmbil
     Private Sub CetakBerdasarPeriode()
         ' Start is pinned to 00:00:00 and end to 23:59:59. The same day in both pickers therefore
         ' passes the check and covers that whole day.
-        TglAwal = Format(DateTimePicker1.Value, "dd/MM/yyyy 00:00:00")
-        TglAkhir = Format(DateTimePicker2.Value, "dd/MM/yyyy 23:59:59")
+        TglAwal = DateTimePicker1.Value.Date
+        TglAkhir = DateTimePicker2.Value.Date.Add(New TimeSpan(23, 59, 59))
         If TglAwal > TglAkhir Then
             MsgBox("Tanggal Awal tidak boleh lebih besar dari tanggal akhir!", MsgBoxStyle.Information + MsgBoxStyle.OkOnly, "Informasi")
             DateTimePicker1.Focus()
@@ -373,17 +369,18 @@ Public Class fRptDaftarAmbil
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
                     .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    tgl_Order = Format(rs.Fields(2).Value, "dd/MM/yyyy")
+                    tgl_Order = CDate(rs.Fields(2).Value).Date
                     .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
                     jam_order = Format(rs.Fields(3).Value, "HH:mm:ss")
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(4).Value, "dd/MM/yyyy"))
-                    tgl_ambil = Format(rs.Fields(4).Value, "dd/MM/yyyy")
+                    tgl_ambil = CDate(rs.Fields(4).Value).Date
                     .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
                     jam_ambil = Format(rs.Fields(5).Value, "HH:mm:ss")
 
-                    selisih_hari = DateDiff("d", tgl_Order, tgl_ambil)
-                    selisih_jam = DateDiff("h", jam_order, jam_ambil)
-                    selisih_menit = Format(jam_ambil, "mm") - Format(jam_order, "mm")
+                    Dim lama As TimeSpan = tgl_ambil.Add(jam_ambil.TimeOfDay) - tgl_Order.Add(jam_order.TimeOfDay)
+                    selisih_hari = lama.Days
+                    selisih_jam = lama.Hours
+                    selisih_menit = lama.Minutes
                     Dim c As Object
                     If selisih_menit < 0 Then
                         c = 60 + selisih_menit
@@ -432,17 +429,18 @@ Public Class fRptDaftarAmbil
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
                     .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    tgl_Order = Format(rs.Fields(2).Value, "dd/MM/yyyy")
+                    tgl_Order = CDate(rs.Fields(2).Value).Date
                     .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
                     jam_order = Format(rs.Fields(3).Value, "HH:mm:ss")
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(4).Value, "dd/MM/yyyy"))
-                    tgl_ambil = Format(rs.Fields(4).Value, "dd/MM/yyyy")
+                    tgl_ambil = CDate(rs.Fields(4).Value).Date
                     .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
                     jam_ambil = Format(rs.Fields(5).Value, "HH:mm:ss")
 
-                    selisih_hari = DateDiff("d", tgl_Order, tgl_ambil)
-                    selisih_jam = DateDiff("h", jam_order, jam_ambil)
-                    selisih_menit = Format(jam_ambil, "mm") - Format(jam_order, "mm")
+                    Dim lama As TimeSpan = tgl_ambil.Add(jam_ambil.TimeOfDay) - tgl_Order.Add(jam_order.TimeOfDay)
+                    selisih_hari = lama.Days
+                    selisih_jam = lama.Hours
+                    selisih_menit = lama.Minutes
                     Dim c As Object
                     If selisih_menit < 0 Then
                         c = 60 + selisih_menit
@@ -474,8 +472,8 @@ Public Class fRptDaftarAmbil
     ''' </summary>
     Private Sub IsiDataPeriode()
         JumRecord = 0
-        TglAwal = Format(DateTimePicker1.Value, "dd/MM/yyyy 00:00:00")
-        TglAkhir = Format(DateTimePicker2.Value, "dd/MM/yyyy 23:59:59")
+        TglAwal = DateTimePicker1.Value.Date
+        TglAkhir = DateTimePicker2.Value.Date.Add(New TimeSpan(23, 59, 59))
         ' A start after the end stops here, before the list is cleared and before any connection
         ' is opened, so the previous rows stay visible.
         If TglAwal > TglAkhir Then
@@ -505,17 +503,18 @@ Public Class fRptDaftarAmbil
                             .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                         End If
                         .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                        tgl_Order = Format(rs.Fields(2).Value, "dd/MM/yyyy")
+                        tgl_Order = CDate(rs.Fields(2).Value).Date
                         .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
                         jam_order = Format(rs.Fields(3).Value, "HH:mm:ss")
                         .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(4).Value, "dd/MM/yyyy"))
-                        tgl_ambil = Format(rs.Fields(4).Value, "dd/MM/yyyy")
+                        tgl_ambil = CDate(rs.Fields(4).Value).Date
                         .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
                         jam_ambil = Format(rs.Fields(5).Value, "HH:mm:ss")
 
-                        selisih_hari = DateDiff("d", tgl_Order, tgl_ambil)
-                        selisih_jam = DateDiff("h", jam_order, jam_ambil)
-                        selisih_menit = Format(jam_ambil, "mm") - Format(jam_order, "mm")
+                        Dim lama As TimeSpan = tgl_ambil.Add(jam_ambil.TimeOfDay) - tgl_Order.Add(jam_order.TimeOfDay)
+                        selisih_hari = lama.Days
+                        selisih_jam = lama.Hours
+                        selisih_menit = lama.Minutes
                         Dim c As Object
                         If selisih_menit < 0 Then
                             c = 60 + selisih_menit

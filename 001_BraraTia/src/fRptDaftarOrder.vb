@@ -287,8 +287,8 @@ Public Class fRptDaftarOrder
         JumRecord = 0
         ' The time part is pinned to the start and end of the day so the order check compares
         ' whole days. Picking the same day in both pickers passes the check.
-        TglAwal = Format(DateTimePicker1.Value, "dd/MM/yyyy 00:00:00")
-        TglAkhir = Format(DateTimePicker2.Value, "dd/MM/yyyy 23:59:59")
+        TglAwal = DateTimePicker1.Value.Date
+        TglAkhir = DateTimePicker2.Value.Date.Add(New TimeSpan(23, 59, 59))
         ' The date check runs before the list is cleared. If it fails, the previous results stay
         ' on screen.
         If TglAwal > TglAkhir Then
@@ -580,8 +580,8 @@ Public Class fRptDaftarOrder
     End Sub
 
     Private Sub CetakBerdasarPeriode()
-        TglAwal = Format(DateTimePicker1.Value, "dd/MM/yyyy 00:00:00")
-        TglAkhir = Format(DateTimePicker2.Value, "dd/MM/yyyy 23:59:59")
+        TglAwal = DateTimePicker1.Value.Date
+        TglAkhir = DateTimePicker2.Value.Date.Add(New TimeSpan(23, 59, 59))
         ' This is the same day-based order check as in IsiDataPeriode. When it fails, no report
         ' window is created.
         If TglAwal > TglAkhir Then

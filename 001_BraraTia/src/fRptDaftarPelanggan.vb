@@ -155,7 +155,7 @@ Public Class fRptDaftarPelanggan
         crp.SetDatabaseLogon("", "<DB_PASSWORD>")
         ' Crystal selection formulas use * as the wildcard, so typing "jl" prints rows whose name
         ' contains "jl". The ListView search uses % for the same purpose.
-        frm.CrvDataPelanggan.SelectionFormula = "{customer.nm_customer} like '*" & TextBox1.Text & "*'"
+        frm.CrvDataPelanggan.SelectionFormula = "{customer.nm_customer} like '*" & Replace(TextBox1.Text, "'", "''") & "*'"
 
         With frm
             .MdiParent = BraraTia.fUtama
@@ -169,7 +169,7 @@ Public Class fRptDaftarPelanggan
 
         frm.CrvDataPelanggan.ReportSource = crp
         crp.SetDatabaseLogon("", "<DB_PASSWORD>")
-        frm.CrvDataPelanggan.SelectionFormula = "{customer.alamat} like '*" & TextBox1.Text & "*'"
+        frm.CrvDataPelanggan.SelectionFormula = "{customer.alamat} like '*" & Replace(TextBox1.Text, "'", "''") & "*'"
 
         With frm
             .MdiParent = BraraTia.fUtama

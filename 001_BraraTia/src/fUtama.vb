@@ -11,8 +11,9 @@ Public Class fUtama
 
     Private Sub mLogin_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mLogin.Click
         ' Users are checked before access rights. Either check opens fPengguna when its table is
-        ' empty, and only a non-empty access table leads on to login or logout.
-        CekTabelPengguna() 'buat cek table pengguna kosong
+        ' empty, and only a non-empty access table leads on to login or logout. A failed user
+        ' check ends here, so its error is shown once.
+        If Not CekTabelPengguna() Then Exit Sub 'buat cek table pengguna kosong
         CekTabelAkses()  'buat cek table akses kososng
     End Sub
 
@@ -70,7 +71,7 @@ Hell:
     End Sub
 
 
-    Private Sub CekTabelPengguna()
+    Private Function CekTabelPengguna() As Boolean
         On Error GoTo hell
         Call Koneksi()
         rs = New ADODB.Recordset
@@ -81,7 +82,7 @@ Hell:
         Else
             Call PutusKoneksi()
         End If
-        Exit Sub
+        Return True
 hell:
         Select Case Err.Number
             Case 0
@@ -93,7 +94,7 @@ hell:
                 MsgBox("Nomer Error: " & Err.Number & vbCr & "Deskripsi Error: " & Err.Description)
                 Me.Close()
         End Select
-    End Sub
+    End Function
 
     Private Sub tKeluar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tKeluar.Click
         mKeluar.PerformClick()

@@ -19,11 +19,12 @@ Public Class fSetup
         Dim PathFolderBL As String = "C:/Program Files/Norrara Laundry"
 
         Try
-            ' An existing folder counts as success. On failure only a message is shown, and the
-            ' timer goes on to the next steps.
+            ' An existing folder counts as success. On failure a message is shown and the steps
+            ' stop, leaving only Selesai to close.
             If System.IO.Directory.Exists(PathFolderBL) Then Exit Sub
             Dim di As IO.DirectoryInfo = System.IO.Directory.CreateDirectory(PathFolderBL)
         Catch ex As Exception
+            Timer1.Stop() : Button1.Text = "Selesai" : Button1.Enabled = True
             MsgBox("Proses membuat folder gagal!", MsgBoxStyle.Information, "Informasi")
             Exit Sub
         End Try
@@ -69,7 +70,9 @@ Public Class fSetup
                 dFile = Pathfile.Substring(StrAsal.Length + 1)  'untuk ambil nama file dari string Path
                 System.IO.File.Copy(System.IO.Path.Combine(StrAsal, dFile), System.IO.Path.Combine(StrTarget, dFile), True)
             Next
-        Catch dgfe As System.IO.DirectoryNotFoundException
+        Catch dgfe As System.Exception
+            ' A missing folder, a denied or a locked file stops the steps, and the message says why.
+            Timer1.Stop() : Button1.Text = "Selesai" : Button1.Enabled = True
             MsgBox(dgfe.Message)
         End Try
     End Sub

@@ -5,12 +5,12 @@ Public Class UjiLaporan
     Private Const Terbalik As String = "Tanggal Awal tidak boleh lebih besar dari tanggal akhir!"
     Private Const TakMuat As String = "Maaf, tidak bisa mencetak berdasarkan alamat pelanggan. " & vbCr & "Ini disebabkan karena kertasnya tidak muat. "
 
-    ''' <summary>Besides the sample orders, ORD-3 of Budi made on the 10th and collected on the
-    ''' 12th, so each filter has a row to keep out.</summary>
+    ''' <summary>Besides the sample orders, ORD-3 of Budi made on the 10th at 20:50 and collected on
+    ''' the 12th at 08:30, so each filter has a row to keep out.</summary>
     Public Sub New()
         DataContoh()
         DataOrder()
-        SQL("insert into tOrder (no_order, tgl_order, jam_order, id_customer, id_user, total_harga, total_bayar, status_ambil) values ('ORD-3', '2026-12-10 00:00:00', '1899-12-30 08:00:00', 2, 1, 5000, 5000, 'Sudah Ambil');" &
+        SQL("insert into tOrder (no_order, tgl_order, jam_order, id_customer, id_user, total_harga, total_bayar, status_ambil) values ('ORD-3', '2026-12-10 00:00:00', '1899-12-30 20:50:00', 2, 1, 5000, 5000, 'Sudah Ambil');" &
             "insert into t_ambil (no_nota, id_order, tgl_ambil, jam_ambil, id_user) values ('ORD-2', 2, '2026-12-15 11:40:00', '1899-12-30 11:40:00', 1), ('ORD-3', 3, '2026-12-12 08:30:00', '1899-12-30 08:30:00', 1)")
         Pengguna("admin", "a", "Report Daftar Layanan", "Report Daftar Pelanggan", "Report Daftar Order", "Report Daftar Pengambilan")
     End Sub
@@ -38,6 +38,17 @@ Public Class UjiLaporan
         Kontrol(Of DateTimePicker)(f, "DateTimePicker2").Value = Akhir
         Kontrol(Of Button)(f, "Button1").PerformClick()
         Return Daftar(f)
+    End Function
+
+    ''' <summary>Runs the steps under a culture that writes the month first.</summary>
+    Private Shared Function BulanDulu(Of T)(ByVal Langkah As Func(Of T)) As T
+        Dim Asal As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
+        Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("en-US")
+        Try
+            Return Langkah()
+        Finally
+            Threading.Thread.CurrentThread.CurrentCulture = Asal
+        End Try
     End Function
 
     Private Function Viewers() As Form()
@@ -112,6 +123,8 @@ Public Class UjiLaporan
 
                      Assert.Equal({"ORD-1", "ORD-2"}, Periode(f, #12/14/2026#, #12/16/2026#))
                      Assert.Equal("CetakDaftarOrder" & vbCrLf & "{qOrder.tgl_order} >= #2026/12/14 00:00:00# and {qOrder.tgl_order} <= #2026/12/16 23:59:59#", Cetak(f))
+                     Assert.Equal({"ORD-1", "ORD-2"}, BulanDulu(Function() Periode(f, #12/13/2026#, #12/14/2026#)))
+                     Assert.Equal("CetakDaftarOrder" & vbCrLf & "{qOrder.tgl_order} >= #2026/12/13 00:00:00# and {qOrder.tgl_order} <= #2026/12/14 23:59:59#", BulanDulu(Function() Cetak(f)))
                      Jawab(DialogResult.OK)
                      Assert.Equal({"ORD-1", "ORD-2"}, Periode(f, #12/17/2026#, #12/16/2026#))
                      Jawab(DialogResult.OK)
@@ -139,7 +152,7 @@ Public Class UjiLaporan
                      Forms.fUtama.mLapAmbil.PerformClick()
                      Dim f As fRptDaftarAmbil = Forms.fRptDaftarAmbil
                      Assert.Equal({"ORD-2", "ORD-3"}, Daftar(f))
-                     Assert.Equal({"1 hari, 1 jam, 40 menit.", "2 hari, 0 jam, 30 menit."}, Daftar(f, 5))
+                     Assert.Equal({"1 hari, 1 jam, 40 menit.", "1 hari, 11 jam, 40 menit."}, Daftar(f, 5))
 
                      Assert.Equal({"ORD-2"}, Cari(f, 1, "an"))
                      Assert.Equal("CetakDaftarAmbil" & vbCrLf & "{qAmbil1.nm_customer} like '*an*'", Cetak(f))
@@ -149,6 +162,9 @@ Public Class UjiLaporan
 
                      Assert.Equal({"ORD-2"}, Periode(f, #12/15/2026#, #12/15/2026#))
                      Assert.Equal("CetakDaftarAmbil" & vbCrLf & "{qAmbil1.tgl_ambil} >= #2026/12/15 00:00:00# and {qAmbil1.tgl_ambil} <= #2026/12/15 23:59:59#", Cetak(f))
+                     Assert.Equal({"ORD-2"}, BulanDulu(Function() Periode(f, #12/13/2026#, #12/15/2026#)))
+                     Assert.Equal({"1 hari, 1 jam, 40 menit."}, Daftar(f, 5))
+                     Assert.Equal("CetakDaftarAmbil" & vbCrLf & "{qAmbil1.tgl_ambil} >= #2026/12/13 00:00:00# and {qAmbil1.tgl_ambil} <= #2026/12/15 23:59:59#", BulanDulu(Function() Cetak(f)))
                      Jawab(DialogResult.OK)
                      Assert.Equal({"ORD-2"}, Periode(f, #12/16/2026#, #12/15/2026#))
                      Jawab(DialogResult.OK)

@@ -4,9 +4,9 @@ Public Class UjiSetup
 
     Private ReadOnly Kerja As String = PathDB & ".setup"
 
-    ''' <summary>Runs fSetup in the scratch folder from Lanjut until its button reads Selesai, then
-    ''' presses Selesai.</summary>
-    Private Sub Pasang()
+    ''' <summary>Runs fSetup in the scratch folder from Lanjut until its button reads Selesai, at the
+    ''' given step, then presses Selesai.</summary>
+    Private Sub Pasang(Optional ByVal Persen As String = "100%")
         IO.Directory.CreateDirectory(Kerja)
         Dim Asal As String = Environment.CurrentDirectory
         Environment.CurrentDirectory = Kerja
@@ -22,7 +22,7 @@ Public Class UjiSetup
                              Application.DoEvents()
                              Threading.Thread.Sleep(10)
                          Loop
-                         Assert.Equal("100%", f.Label3.Text)
+                         Assert.Equal(Persen, f.Label3.Text)
                          f.Button1.PerformClick()
                          Assert.False(f.Visible)
                      End Sub)
@@ -47,10 +47,21 @@ Public Class UjiSetup
     End Sub
 
     <Fact>
-    Public Sub SetupTanpaPaketMemberiPesanLaluSelesai()
+    Public Sub SetupTanpaPaketMemberiPesanLaluBerhenti()
         Jawab(DialogResult.OK)
-        Pasang()
+        Pasang("40%")
         Assert.Contains("Paket Install", Pesan(0))
         Assert.Empty(IO.Directory.GetFiles(IO.Path.Combine(Kerja, "C:", "Program Files", "Norrara Laundry")))
+    End Sub
+
+    <Fact>
+    Public Sub SetupBerhentiBilaFileTargetTakBisaDitimpa()
+        IO.Directory.CreateDirectory(IO.Path.Combine(Kerja, "Paket Install"))
+        IO.File.WriteAllText(IO.Path.Combine(Kerja, "Paket Install", "BraraTia.exe"), "BraraTia.exe")
+        IO.Directory.CreateDirectory(IO.Path.Combine(Kerja, "C:", "Program Files", "Norrara Laundry", "BraraTia.exe"))
+        Jawab(DialogResult.OK)
+        Pasang("40%")
+        Assert.Contains("BraraTia.exe", Pesan(0))
+        Assert.False(IO.File.Exists(IO.Path.Combine(Kerja, "Desktop", "Norrara Laundry 2.0.lnk")))
     End Sub
 End Class
