@@ -51,7 +51,7 @@ Module ModulKoneksi
         End If
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select count(*) From akses Where id_user=? and akses=?", IdUserAktif, AksesMenu), , 3, 3)
+        rs.Open(Perintah("Select count(*) From akses Where id_user=? and akses=?", IdUserAktif, AksesMenu), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Dim Boleh As Boolean = rs(0).Value <> 0
         Call PutusKoneksi()
         If Not Boleh Then MsgBox("Anda tidak mempunyai hak akses ke menu " & AksesMenu & "!", MsgBoxStyle.Information, "Informasi")

@@ -6,14 +6,14 @@ Public Class fAksesUser
         If Not Visible Then Exit Sub
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select id_user From pengguna Where nm_user=?", TextBox1.Text), , 3, 3)
+        rs.Open(Perintah("Select id_user From pengguna Where nm_user=?", TextBox1.Text), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         IdUser = rs(0).Value
 
         For i As Integer = 0 To CheckedListBox1.Items.Count - 1
             CheckedListBox1.SetItemChecked(i, False)
         Next
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select akses From akses Where id_user=?", IdUser), , 3, 3)
+        rs.Open(Perintah("Select akses From akses Where id_user=?", IdUser), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rs.EOF
             If CheckedListBox1.Items.Contains(rs(0).Value) Then CheckedListBox1.SetItemChecked(CheckedListBox1.Items.IndexOf(rs(0).Value), True)
             rs.MoveNext()
@@ -29,9 +29,9 @@ Public Class fAksesUser
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Delete From akses Where id_user=?", IdUser), , 3, 3)
+        rs.Open(Perintah("Delete From akses Where id_user=?", IdUser), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         rs = New ADODB.Recordset
-        rs.Open("Select * From akses", cn, 3, 3)
+        rs.Open("Select * From akses", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         For Each Akses As String In CheckedListBox1.CheckedItems
             rs.AddNew()
             rs.Fields(1).Value = IdUser

@@ -111,9 +111,7 @@ Public Class fAmbil
             cmdCustomer.CommandText = "Select id_customer from customer where nm_customer=?"
             ' The declared size is kept at least 1, even when the text is empty.
             cmdCustomer.Parameters.Append(cmdCustomer.CreateParameter("nm_customer", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, Math.Max(Len(TextBox9.Text), 1), TextBox9.Text))
-            ' Cursor type 3 is static and lock type 4 is batch optimistic. The save calls use lock
-            ' type 3, which is optimistic.
-            rs.Open(cmdCustomer, , 3, 4)
+            rs.Open(cmdCustomer, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockBatchOptimistic)
             ' If no customer has this name, the recordset is empty and reading rs(0) raises an
             ' error.
             idCustomer = rs(0).Value
@@ -124,7 +122,7 @@ Public Class fAmbil
             Call Koneksi()
 
             rs = New Recordset
-            rs.Open("Select d.id_layanan, l.nm_layanan, k.nm_kategori, d.qty, s.nm_satuan, d.harga_satuan from layanan l, kategori k, satuan s, detail_order d where d.id_layanan = l.id_layanan and l.id_kategori = k.id_kategori and l.id_satuan = s.id_satuan and d.id_order=" & idOrder & " order by d.id_layanan asc", cn, 3, 4)
+            rs.Open("Select d.id_layanan, l.nm_layanan, k.nm_kategori, d.qty, s.nm_satuan, d.harga_satuan from layanan l, kategori k, satuan s, detail_order d where d.id_layanan = l.id_layanan and l.id_kategori = k.id_kategori and l.id_satuan = s.id_satuan and d.id_order=" & idOrder & " order by d.id_layanan asc", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockBatchOptimistic)
             rs.MoveFirst()
             While Not rs.EOF
                 With ListView1.Items
@@ -213,7 +211,7 @@ Public Class fAmbil
             cmdOrder.ActiveConnection = cn
             cmdOrder.CommandText = "Select count(no_order) from tOrder where no_order=?"
             cmdOrder.Parameters.Append(cmdOrder.CreateParameter("no_order", DataTypeEnum.adVarWChar, ParameterDirectionEnum.adParamInput, Math.Max(Len(TextBox1.Text), 1), TextBox1.Text))
-            rs.Open(cmdOrder, , 3, 3)
+            rs.Open(cmdOrder, , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             If rs(0).Value <> 0 Then
                 Call PutusKoneksi()
                 If MsgBox("Nomer Order " & TextBox1.Text & " apakah SUDAH LUNAS dan SELESAI untuk diambil? Jika SUDAH silahkah klik YES, jika BELUM klik NO.", MsgBoxStyle.YesNo, "Konfirmasi") = MsgBoxResult.Yes Then
@@ -237,7 +235,7 @@ Public Class fAmbil
         Call Koneksi()
 
         rs = New Recordset
-        rs.Open("Select * From t_ambil", cn, 3, 3)
+        rs.Open("Select * From t_ambil", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         With rs
             .AddNew()
             ' Fields are set by position, so the column order of t_ambil must stay: order number,
@@ -263,7 +261,7 @@ Public Class fAmbil
         Else
             Call Koneksi()
             rs = New ADODB.Recordset
-            rs.Open("Select * From tOrder where id_order=" & idOrder & "", cn, 3, 3)
+            rs.Open("Select * From tOrder where id_order=" & idOrder & "", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             With rs
                 .Update()
                 ' Fields are set by position: field 7 gets the amount paid and field 8 gets the
@@ -283,10 +281,10 @@ Public Class fAmbil
         rs = New ADODB.Recordset
         ' Rows are counted first, so an empty perusahaan table leaves the receipt header blank
         ' instead of failing. Only the first row is used.
-        rs.Open("Select count(*) From perusahaan", cn, 3, 3)
+        rs.Open("Select count(*) From perusahaan", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If rs(0).Value <> 0 Then
             rs = New Recordset
-            rs.Open("Select * From perusahaan", cn, 3, 3)
+            rs.Open("Select * From perusahaan", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             idPerusahaan = rs(0).Value
             nmPerusahaan = rs(1).Value
             alamatPerusahaan = rs(2).Value

@@ -33,7 +33,7 @@ Public Class fDaftarOrder
         ListView1.Items.Clear()
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select o.id_order, o.no_order, o.tgl_order, c.nm_customer, o.total_harga From tOrder o, customer c Where o.id_customer=c.id_customer and o.status_ambil='Belum' and (o.no_order like ? or c.nm_customer like ?) Order By o.id_order asc", cari, cari), , 3, 3)
+        rs.Open(Perintah("Select o.id_order, o.no_order, o.tgl_order, c.nm_customer, o.total_harga From tOrder o, customer c Where o.id_customer=c.id_customer and o.status_ambil='Belum' and (o.no_order like ? or c.nm_customer like ?) Order By o.id_order asc", cari, cari), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rs.EOF
             With ListView1.Items
                 .Add(rs.Fields(1).Value, 0)

@@ -36,7 +36,7 @@ Public Class fDaftarPelanggan
         rs = New ADODB.Recordset
         ' The count runs first because MoveFirst on an empty recordset raises an error. With no
         ' customers the list stays empty.
-        rs.Open("Select count(*) From customer", cn, 3, 3)
+        rs.Open("Select count(*) From customer", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         If rs.Fields(0).Value <> 0 Then
 
@@ -44,7 +44,7 @@ Public Class fDaftarPelanggan
             rs.Open("Select c.id_customer, c.nm_customer, c.alamat, " & _
                     "c.kota, c.kode_pos, c.telepon " & _
                     "From customer c " & _
-                    "Order By c.id_customer asc", cn, 3, 3)
+                    "Order By c.id_customer asc", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             rs.MoveFirst()
             Do While rs.EOF = False
 
@@ -170,14 +170,14 @@ Public Class fDaftarPelanggan
 
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(BuatPerintahCari("Select Count(*) From Customer Where nm_customer like ?", cari), , 3, 3)
+        rs.Open(BuatPerintahCari("Select Count(*) From Customer Where nm_customer like ?", cari), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
 
         If rs.Fields(0).Value <> 0 Then
 
             rs = New ADODB.Recordset
             ' Select * is read by field position, so the table's column order must match the
             ' explicit list in TampilkanDataPelanggan.
-            rs.Open(BuatPerintahCari("Select * from customer where nm_customer like ? Order By id_customer asc", cari), , 3, 3)
+            rs.Open(BuatPerintahCari("Select * from customer where nm_customer like ? Order By id_customer asc", cari), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             rs.MoveFirst()
             Do While rs.EOF = False
 

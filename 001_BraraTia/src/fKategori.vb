@@ -21,7 +21,7 @@ Public Class fKategori
         TextBox1.Text = ""
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("Select * From " & Tabel & " Order By id_" & Tabel & " asc", cn, 3, 3)
+        rs.Open("Select * From " & Tabel & " Order By id_" & Tabel & " asc", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rs.EOF
             With ListView1.Items
                 .Add(rs.Fields(1).Value, 0)
@@ -54,7 +54,7 @@ Public Class fKategori
         If idKategori = 0 Then MsgBox("Pilih dulu datanya pada daftar!", MsgBoxStyle.Information, "Informasi") : Return False
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select * From " & Tabel & " Where id_" & Tabel & "=?", idKategori), , 3, 3)
+        rs.Open(Perintah("Select * From " & Tabel & " Where id_" & Tabel & "=?", idKategori), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Return True
     End Function
 
@@ -62,7 +62,7 @@ Public Class fKategori
         If Not Terisi() Then Exit Sub
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("Select * From " & Tabel, cn, 3, 3)
+        rs.Open("Select * From " & Tabel, cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         rs.AddNew()
         rs.Fields(1).Value = Trim(TextBox1.Text)
         rs.Update()

@@ -23,7 +23,7 @@ Public Class fKustomer
         Next
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("Select * From customer Order By id_customer asc", cn, 3, 3)
+        rs.Open("Select * From customer Order By id_customer asc", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rs.EOF
             With ListView1.Items
                 .Add(rs.Fields(1).Value, 0)
@@ -63,7 +63,7 @@ Public Class fKustomer
         If idCustomer = 0 Then MsgBox("Pilih dulu datanya pada daftar!", MsgBoxStyle.Information, "Informasi") : Return False
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select * From customer Where id_customer=?", idCustomer), , 3, 3)
+        rs.Open(Perintah("Select * From customer Where id_customer=?", idCustomer), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Return True
     End Function
 
@@ -80,7 +80,7 @@ Public Class fKustomer
         If Not Terisi() Then Exit Sub
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("Select * From customer", cn, 3, 3)
+        rs.Open("Select * From customer", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         rs.AddNew()
         Call IsiField()
         Call PutusKoneksi()

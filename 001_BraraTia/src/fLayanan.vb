@@ -24,7 +24,7 @@ Public Class fLayanan
         Id.Clear()
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Sql, cn, 3, 3)
+        rs.Open(Sql, cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rs.EOF
             Id.Add(rs.Fields(0).Value)
             Combo.Items.Add(rs.Fields(1).Value)
@@ -43,7 +43,7 @@ Public Class fLayanan
         ComboBox2.SelectedIndex = -1
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("select l.id_layanan, l.nm_layanan, l.keterangan, k.nm_kategori, s.nm_satuan, l.harga_jual from layanan l,kategori k, satuan s where l.id_kategori=k.id_kategori and l.id_satuan=s.id_satuan order by l.id_layanan", cn, 3, 3)
+        rs.Open("select l.id_layanan, l.nm_layanan, l.keterangan, k.nm_kategori, s.nm_satuan, l.harga_jual from layanan l,kategori k, satuan s where l.id_kategori=k.id_kategori and l.id_satuan=s.id_satuan order by l.id_layanan", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rs.EOF
             With ListView1.Items
                 .Add(rs.Fields(1).Value, 0)
@@ -90,7 +90,7 @@ Public Class fLayanan
         If idLayanan = 0 Then MsgBox("Pilih dulu datanya pada daftar!", MsgBoxStyle.Information, "Informasi") : Return False
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select * From layanan Where id_layanan=?", idLayanan), , 3, 3)
+        rs.Open(Perintah("Select * From layanan Where id_layanan=?", idLayanan), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Return True
     End Function
 
@@ -112,7 +112,7 @@ Public Class fLayanan
         If Not Terisi() Then Exit Sub
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("Select * From layanan", cn, 3, 3)
+        rs.Open("Select * From layanan", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         rs.AddNew()
         Call IsiField()
         Call PutusKoneksi()

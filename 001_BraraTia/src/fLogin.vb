@@ -18,7 +18,7 @@ Public Class fLogin
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select * From pengguna Where nm_user=?", TextBox1.Text), , 3, 3)
+        rs.Open(Perintah("Select * From pengguna Where nm_user=?", TextBox1.Text), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If rs.EOF OrElse rs(2).Value <> TextBox2.Text Then
             Call PutusKoneksi()
             MsgBox("Nama pengguna atau password salah!", MsgBoxStyle.Exclamation, "Perhatian!")

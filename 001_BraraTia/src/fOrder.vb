@@ -65,12 +65,12 @@ Public Class fOrder
         ' The next order number holds the next id, so it is not used by any order yet.
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("Select max(id_order) From tOrder", cn, 3, 3)
+        rs.Open("Select max(id_order) From tOrder", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         TextBox1.Text = "ORD" & Format(Now, "yyMMdd") & "-" & Format(If(IsDBNull(rs(0).Value), 0, rs(0).Value) + 1, "0000")
         idLayananPilihan.Clear()
         ComboBox1.Items.Clear()
         rs = New ADODB.Recordset
-        rs.Open("Select id_layanan, nm_layanan From layanan Order By nm_layanan asc", cn, 3, 3)
+        rs.Open("Select id_layanan, nm_layanan From layanan Order By nm_layanan asc", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Do While Not rs.EOF
             idLayananPilihan.Add(rs(0).Value)
             ComboBox1.Items.Add(rs(1).Value)
@@ -107,7 +107,7 @@ Public Class fOrder
         If ComboBox1.SelectedIndex = -1 Then Exit Sub
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select l.id_layanan, l.id_kategori, k.nm_kategori, l.id_satuan, s.nm_satuan, l.harga_jual From layanan l, kategori k, satuan s Where l.id_kategori=k.id_kategori and l.id_satuan=s.id_satuan and l.id_layanan=?", idLayananPilihan(ComboBox1.SelectedIndex)), , 3, 3)
+        rs.Open(Perintah("Select l.id_layanan, l.id_kategori, k.nm_kategori, l.id_satuan, s.nm_satuan, l.harga_jual From layanan l, kategori k, satuan s Where l.id_kategori=k.id_kategori and l.id_satuan=s.id_satuan and l.id_layanan=?", idLayananPilihan(ComboBox1.SelectedIndex)), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         idLayanan = rs(0).Value
         idKategori = rs(1).Value
         nmKategori = rs(2).Value
@@ -190,7 +190,7 @@ Public Class fOrder
         Dim idOrder As Integer
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("Select * From tOrder", cn, 3, 3)
+        rs.Open("Select * From tOrder", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         With rs
             .AddNew()
             .Fields(1).Value = TextBox1.Text
@@ -206,7 +206,7 @@ Public Class fOrder
         End With
 
         rs = New ADODB.Recordset
-        rs.Open("Select * From detail_order", cn, 3, 3)
+        rs.Open("Select * From detail_order", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         For Each Item As ListViewItem In ListView1.Items
             rs.AddNew()
             rs.Fields(1).Value = idOrder
@@ -223,10 +223,10 @@ Public Class fOrder
     Private Sub AmbilDataPerusahaan()
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("Select count(*) From perusahaan", cn, 3, 3)
+        rs.Open("Select count(*) From perusahaan", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If rs(0).Value <> 0 Then
             rs = New ADODB.Recordset
-            rs.Open("Select * From perusahaan", cn, 3, 3)
+            rs.Open("Select * From perusahaan", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             nmPerusahaan = rs(1).Value
             alamatPerusahaan = rs(2).Value
             teleponPerusahaan = rs(3).Value

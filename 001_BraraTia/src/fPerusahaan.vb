@@ -8,7 +8,7 @@ Public Class fPerusahaan
         TextBox3.Text = ""
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("Select * From perusahaan", cn, 3, 3)
+        rs.Open("Select * From perusahaan", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If Not rs.EOF Then
             TextBox1.Text = rs(1).Value
             TextBox2.Text = rs(2).Value
@@ -20,7 +20,7 @@ Public Class fPerusahaan
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("Select * From perusahaan", cn, 3, 3)
+        rs.Open("Select * From perusahaan", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If rs.EOF Then rs.AddNew()
         rs.Fields(1).Value = TextBox1.Text
         rs.Fields(2).Value = TextBox2.Text

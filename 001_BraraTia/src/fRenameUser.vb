@@ -19,7 +19,7 @@ Public Class fRenameUser
 
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select count(*) From pengguna Where nm_user=? and id_user<>?", Trim(TextBox2.Text), id_user), , 3, 3)
+        rs.Open(Perintah("Select count(*) From pengguna Where nm_user=? and id_user<>?", Trim(TextBox2.Text), id_user), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If rs(0).Value <> 0 Then
             Call PutusKoneksi()
             MsgBox("Nama pengguna " & Trim(TextBox2.Text) & " sudah dipakai pengguna lain!", MsgBoxStyle.Exclamation, "Perhatian!")
@@ -27,7 +27,7 @@ Public Class fRenameUser
             Exit Sub
         End If
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select * From pengguna Where id_user=?", id_user), , 3, 3)
+        rs.Open(Perintah("Select * From pengguna Where id_user=?", id_user), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         rs.Fields(1).Value = Trim(TextBox2.Text)
         rs.Update()
         Call PutusKoneksi()

@@ -6,7 +6,7 @@ Public Class fResetDB
         Call Koneksi()
         For Each Tabel As String In {"kategori", "satuan", "customer", "layanan", "tOrder", "detail_order", "t_ambil", "perusahaan"}
             rs = New ADODB.Recordset
-            rs.Open("Delete From " & Tabel, cn, 3, 3)
+            rs.Open("Delete From " & Tabel, cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Next
         Call PutusKoneksi()
         MsgBox("Reset database selesai.", MsgBoxStyle.Information, "Informasi")

@@ -19,7 +19,7 @@ Public Class fTambahUser
 
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select count(*) From pengguna Where nm_user=?", Trim(TextBox1.Text)), , 3, 3)
+        rs.Open(Perintah("Select count(*) From pengguna Where nm_user=?", Trim(TextBox1.Text)), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If rs(0).Value <> 0 Then
             Call PutusKoneksi()
             MsgBox("Nama pengguna " & Trim(TextBox1.Text) & " sudah ada!", MsgBoxStyle.Exclamation, "Perhatian!")
@@ -28,7 +28,7 @@ Public Class fTambahUser
         End If
 
         rs = New ADODB.Recordset
-        rs.Open("Select * From pengguna", cn, 3, 3)
+        rs.Open("Select * From pengguna", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         With rs
             .AddNew()
             .Fields(1).Value = Trim(TextBox1.Text)

@@ -18,7 +18,7 @@ Public Class fUbahPassword
 
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select * From pengguna Where id_user=?", IdUserAktif), , 3, 3)
+        rs.Open(Perintah("Select * From pengguna Where id_user=?", IdUserAktif), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         If rs(2).Value <> TextBox1.Text Then
             Call PutusKoneksi()
             MsgBox("Password lama salah!", MsgBoxStyle.Exclamation, "Perhatian!")
