@@ -127,14 +127,14 @@ Public Class fAmbil
             While Not rs.EOF
                 With ListView1.Items
                     .Add(rs(1).Value, 0)
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs(2).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs(3).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs(4).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs(2).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs(3).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs(4).Value)
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs(5).Value, "###,###,##0"))
                     ' The amount is quantity times unit price. For example, 2 × 7000 shows as
                     ' "14,000".
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs(3).Value * rs(5).Value, "###,###,##0"))
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs(0).Value)
                 End With
                 rs.MoveNext()
             End While

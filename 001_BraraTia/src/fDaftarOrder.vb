@@ -43,9 +43,9 @@ Public Class fDaftarOrder
                     .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                 End If
                 .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(2).Value, "dd/MM/yyyy"))
-                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
+                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
                 .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(4).Value, "###,###,##0"))
-                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
             End With
             rs.MoveNext()
         Loop

@@ -63,13 +63,13 @@ Public Class fDaftarPelanggan
 
                     End If
 
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
                     ' The id is added last so it lands at SubItems(5), matching the hidden column.
                     ' Name is field 1 and becomes the item text, SubItems(0).
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
 
                 End With
 
@@ -195,11 +195,11 @@ Public Class fDaftarPelanggan
 
                     End If
 
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
 
                 End With
 

@@ -30,7 +30,7 @@ Public Class fKategori
                 Else
                     .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                 End If
-                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
             End With
             rs.MoveNext()
         Loop

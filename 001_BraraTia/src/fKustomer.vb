@@ -33,9 +33,9 @@ Public Class fKustomer
                     .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                 End If
                 For i As Integer = 2 To 5
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(i).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(i).Value)
                 Next
-                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
             End With
             rs.MoveNext()
         Loop

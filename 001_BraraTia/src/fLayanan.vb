@@ -52,11 +52,11 @@ Public Class fLayanan
                 Else
                     .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                 End If
-                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
+                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
                 .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(5).Value, "###,###,##0"))
-                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
             End With
             rs.MoveNext()
         Loop

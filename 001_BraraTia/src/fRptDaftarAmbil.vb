@@ -102,15 +102,15 @@ Public Class fRptDaftarAmbil
                     Else
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
                     ' Only the date part is kept; the time of day comes from jam_order.
                     tgl_Order = CDate(rs.Fields(2).Value).Date
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
                     ' Only the time of day is used, added to the date below.
                     jam_order = Format(rs.Fields(3).Value, "HH:mm:ss")
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(4).Value, "dd/MM/yyyy"))
                     tgl_ambil = CDate(rs.Fields(4).Value).Date
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
                     jam_ambil = Format(rs.Fields(5).Value, "HH:mm:ss")
 
                     ' The difference is the time elapsed from the order's date and time to the
@@ -129,14 +129,14 @@ Public Class fRptDaftarAmbil
                     .Item(ListView1.Items.Count - 1).SubItems.Add(selisih_hari & " hari, " & selisih_jam & " jam, " & c & " menit.")
 
 
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(7).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(8).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(7).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(8).Value)
                     ' Groups thousands with the culture's separator, e.g. 1234567 becomes
                     ' "1,234,567". Zero still shows as "0" because of the final 0 in the pattern.
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(9).Value, "###,###,##0"))
                     ' Last sub-item fills the zero-width Id Ambil column.
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
                 End With
                 rs.MoveNext()
             Loop
@@ -368,13 +368,13 @@ Public Class fRptDaftarAmbil
                     Else
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
                     tgl_Order = CDate(rs.Fields(2).Value).Date
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
                     jam_order = Format(rs.Fields(3).Value, "HH:mm:ss")
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(4).Value, "dd/MM/yyyy"))
                     tgl_ambil = CDate(rs.Fields(4).Value).Date
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
                     jam_ambil = Format(rs.Fields(5).Value, "HH:mm:ss")
 
                     Dim lama As TimeSpan = tgl_ambil.Add(jam_ambil.TimeOfDay) - tgl_Order.Add(jam_order.TimeOfDay)
@@ -390,11 +390,11 @@ Public Class fRptDaftarAmbil
                     .Item(ListView1.Items.Count - 1).SubItems.Add(selisih_hari & " hari, " & selisih_jam & " jam, " & c & " menit.")
 
 
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(7).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(8).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(7).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(8).Value)
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(9).Value, "###,###,##0"))
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
                 End With
                 rs.MoveNext()
             Loop
@@ -428,13 +428,13 @@ Public Class fRptDaftarAmbil
                     Else
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
                     tgl_Order = CDate(rs.Fields(2).Value).Date
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
                     jam_order = Format(rs.Fields(3).Value, "HH:mm:ss")
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(4).Value, "dd/MM/yyyy"))
                     tgl_ambil = CDate(rs.Fields(4).Value).Date
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
                     jam_ambil = Format(rs.Fields(5).Value, "HH:mm:ss")
 
                     Dim lama As TimeSpan = tgl_ambil.Add(jam_ambil.TimeOfDay) - tgl_Order.Add(jam_order.TimeOfDay)
@@ -450,11 +450,11 @@ Public Class fRptDaftarAmbil
                     .Item(ListView1.Items.Count - 1).SubItems.Add(selisih_hari & " hari, " & selisih_jam & " jam, " & c & " menit.")
 
 
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(7).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(8).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(7).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(8).Value)
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(9).Value, "###,###,##0"))
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
                 End With
                 rs.MoveNext()
             Loop
@@ -502,13 +502,13 @@ Public Class fRptDaftarAmbil
                         Else
                             .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                         End If
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
                         tgl_Order = CDate(rs.Fields(2).Value).Date
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
                         jam_order = Format(rs.Fields(3).Value, "HH:mm:ss")
                         .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(4).Value, "dd/MM/yyyy"))
                         tgl_ambil = CDate(rs.Fields(4).Value).Date
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
                         jam_ambil = Format(rs.Fields(5).Value, "HH:mm:ss")
 
                         Dim lama As TimeSpan = tgl_ambil.Add(jam_ambil.TimeOfDay) - tgl_Order.Add(jam_order.TimeOfDay)
@@ -524,11 +524,11 @@ Public Class fRptDaftarAmbil
                         .Item(ListView1.Items.Count - 1).SubItems.Add(selisih_hari & " hari, " & selisih_jam & " jam, " & c & " menit.")
 
 
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value).ToString()
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(7).Value).ToString()
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(8).Value).ToString()
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(7).Value)
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(8).Value)
                         .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(9).Value, "###,###,##0"))
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
 
                     End With
                     rs.MoveNext()

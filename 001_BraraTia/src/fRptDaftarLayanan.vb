@@ -69,13 +69,13 @@ Public Class fRptDaftarLayanan
                     Else
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
                     ' This gives grouped thousands with no decimals, e.g. 15000 shows as "15,000"
                     ' with the culture's separator.
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(5).Value, "###,###,##0"))
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
 
                 End With
                 rs.MoveNext()
@@ -161,11 +161,11 @@ Public Class fRptDaftarLayanan
                     Else
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(5).Value, "###,###,##0"))
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
 
                 End With
                 rs.MoveNext()

@@ -98,22 +98,22 @@ Public Class fRptDaftarOrder
                     Else
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)
                     ' "###,###,##0" groups thousands and always shows at least one digit, so 0
                     ' prints as "0" and 1234567 as "1,234,567". The grouping character comes from
                     ' the current culture.
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(7).Value, "###,###,##0"))
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(8).Value, "###,###,##0"))
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(9).Value, "###,###,##0"))
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(10).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(10).Value)
                     ' The id_order field goes into the zero-width last column, so it stays out of
                     ' sight. Field 1, no_order, is the item text, and the other fields follow the
                     ' column order built in BikinKolomListView.
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
                 End With
                 rs.MoveNext()
             Loop
@@ -218,16 +218,16 @@ Public Class fRptDaftarOrder
                     Else
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(7).Value, "###,###,##0"))
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(8).Value, "###,###,##0"))
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(9).Value, "###,###,##0"))
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(10).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(10).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
                 End With
                 rs.MoveNext()
             Loop
@@ -262,16 +262,16 @@ Public Class fRptDaftarOrder
                     Else
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(7).Value, "###,###,##0"))
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(8).Value, "###,###,##0"))
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(9).Value, "###,###,##0"))
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(10).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(10).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
                 End With
                 rs.MoveNext()
             Loop
@@ -319,16 +319,16 @@ Public Class fRptDaftarOrder
                     Else
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(7).Value, "###,###,##0"))
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(8).Value, "###,###,##0"))
                     .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(9).Value, "###,###,##0"))
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(10).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(10).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
                 End With
                 rs.MoveNext()
             Loop
@@ -373,16 +373,16 @@ Public Class fRptDaftarOrder
                         Else
                             .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                         End If
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value).ToString()
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)
                         .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(7).Value, "###,###,##0"))
                         .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(8).Value, "###,###,##0"))
                         .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(9).Value, "###,###,##0"))
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(10).Value).ToString()
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(10).Value)
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
                     End With
                     rs.MoveNext()
                 Loop
@@ -412,16 +412,16 @@ Public Class fRptDaftarOrder
                         Else
                             .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                         End If
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value).ToString()
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)
                         .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(7).Value, "###,###,##0"))
                         .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(8).Value, "###,###,##0"))
                         .Item(ListView1.Items.Count - 1).SubItems.Add(Format(rs.Fields(9).Value, "###,###,##0"))
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(10).Value).ToString()
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(10).Value)
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
                     End With
                     rs.MoveNext()
                 Loop

@@ -71,11 +71,11 @@ Public Class fRptDaftarPelanggan
                     Else
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
                 End With
                 rs.MoveNext()
             Loop
@@ -241,11 +241,11 @@ Public Class fRptDaftarPelanggan
                     Else
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
                 End With
                 rs.MoveNext()
             Loop
@@ -278,11 +278,11 @@ Public Class fRptDaftarPelanggan
                     Else
                         .Item(ListView1.Items.Count - 1).BackColor = Color.LightCyan
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value).ToString()
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value).ToString()
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(2).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(3).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(4).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(5).Value)
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(0).Value)
                 End With
                 rs.MoveNext()
             Loop
