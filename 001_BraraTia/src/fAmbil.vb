@@ -16,10 +16,7 @@ Public Class fAmbil
     End Sub
 
     Private Sub fAmbil_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles Me.KeyDown
-        Dim ndx As Integer
-
-        ndx = e.KeyCode
-        Select Case ndx
+        Select Case e.KeyCode
             Case Keys.F7
                 Button7.PerformClick()
             Case Keys.F8
@@ -261,7 +258,7 @@ Public Class fAmbil
         Else
             Call Koneksi()
             rs = New ADODB.Recordset
-            rs.Open("Select * From tOrder where id_order=" & idOrder & "", cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
+            rs.Open("Select * From tOrder where id_order=" & idOrder, cn, ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
             With rs
                 .Update()
                 ' Fields are set by position: field 7 gets the amount paid and field 8 gets the

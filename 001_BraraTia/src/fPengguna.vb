@@ -140,7 +140,7 @@ Public Class fPengguna
                 rs.Open("Select * From pengguna Where Nm_User='" & Replace(Jebakan, "'", "''") & "'", cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
                 ' id_user_rename takes the matched row's id, and HapusAkses deletes access rows by
                 ' that id.
-                id_user_rename = CInt(rs.Fields(0).Value)
+                id_user_rename = rs.Fields(0).Value
 
                 ' Only the current record is deleted, which is the first row matching the name.
                 rs.Delete()
@@ -170,7 +170,7 @@ Public Class fPengguna
 
         If Not rs(0).Value = 0 Then
             rs = New ADODB.Recordset
-            rs.Open("Select * From Akses Where Id_User=" & id_user_rename & "", cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+            rs.Open("Select * From Akses Where Id_User=" & id_user_rename, cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
             rs.MoveFirst()
 
             ' Delete removes the current record, then MoveNext advances. The loop ends at EOF.
@@ -239,7 +239,7 @@ Public Class fPengguna
     Private Sub CekStatusPengguna()
         Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("select status from pengguna where id_user=" & id_user_status & "", cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+        rs.Open("select status from pengguna where id_user=" & id_user_status, cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
         ' Any status other than 'aktif' counts as inactive. The item therefore toggles: 'tidak
         ' aktif' becomes 'aktif', and a second click reverts it.
         If rs(0).Value = "aktif" Then
@@ -258,7 +258,7 @@ Public Class fPengguna
     Private Sub UbahStatusKeNonAktif()
         Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("select count(*) from pengguna where id_user=" & id_user_status & "", cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+        rs.Open("select count(*) from pengguna where id_user=" & id_user_status, cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
         ' The update is skipped when the id is no longer present, for example when the row was
         ' deleted after the list was loaded.
         If Not rs(0).Value = 0 Then
@@ -273,7 +273,7 @@ Public Class fPengguna
     Private Sub UbahStatusKeAktif()
         Koneksi()
         rs = New ADODB.Recordset
-        rs.Open("select count(*) from pengguna where id_user=" & id_user_status & "", cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
+        rs.Open("select count(*) from pengguna where id_user=" & id_user_status, cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)
         If Not rs(0).Value = 0 Then
             rs = New ADODB.Recordset
             rs.Open("update pengguna set status='aktif' where id_user=" & id_user_status & " ", cn, CursorTypeEnum.adOpenStatic, LockTypeEnum.adLockOptimistic)

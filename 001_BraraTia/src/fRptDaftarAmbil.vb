@@ -546,7 +546,7 @@ Public Class fRptDaftarAmbil
     ''' Enter (character 13) runs the search as if Cari were clicked.
     ''' </summary>
     Private Sub TextBox1_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             Button1.PerformClick()
         End If
     End Sub

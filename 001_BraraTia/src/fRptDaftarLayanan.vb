@@ -17,9 +17,7 @@ Public Class fRptDaftarLayanan
         Me.WindowState = FormWindowState.Maximized
     End Sub
     Private Sub BikinKolomListView()
-        Dim LstView As ListView.ColumnHeaderCollection
-        LstView = ListView1.Columns
-        With LstView
+        With ListView1.Columns
             .Clear()
             .Add("Nama Layanan", 200)
             .Add("Keterangan", 300)
@@ -30,7 +28,6 @@ Public Class fRptDaftarLayanan
             .Add("Id Layanan", 0)
 
         End With
-        LstView = Nothing
     End Sub
     Private Sub CuciForm()
         With ComboBox1

@@ -296,7 +296,7 @@ Public Class fRptDaftarPelanggan
 
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
         ' 13 is the Enter key, so pressing Enter in the keyword box runs the search.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             Button1.PerformClick()
         End If
     End Sub

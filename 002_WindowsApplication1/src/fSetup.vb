@@ -22,7 +22,7 @@ Public Class fSetup
             ' An existing folder counts as success. On failure a message is shown and the steps
             ' stop, leaving only Selesai to close.
             If System.IO.Directory.Exists(PathFolderBL) Then Exit Sub
-            Dim di As IO.DirectoryInfo = System.IO.Directory.CreateDirectory(PathFolderBL)
+            System.IO.Directory.CreateDirectory(PathFolderBL)
         Catch ex As Exception
             Timer1.Stop() : Button1.Text = "Selesai" : Button1.Enabled = True
             MsgBox("Proses membuat folder gagal!", MsgBoxStyle.Information, "Informasi")
