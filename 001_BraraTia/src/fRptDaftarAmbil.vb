@@ -120,13 +120,13 @@ Public Class fRptDaftarAmbil
                     selisih_hari = lama.Days
                     selisih_jam = lama.Hours
                     selisih_menit = lama.Minutes
-                    Dim c As Object
+                    Dim menit As Object
                     If selisih_menit < 0 Then
-                        c = 60 + selisih_menit
+                        menit = 60 + selisih_menit
                     Else
-                        c = selisih_menit
+                        menit = selisih_menit
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(selisih_hari & " hari, " & selisih_jam & " jam, " & c & " menit.")
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(selisih_hari & " hari, " & selisih_jam & " jam, " & menit & " menit.")
 
 
                     .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)
@@ -381,13 +381,13 @@ Public Class fRptDaftarAmbil
                     selisih_hari = lama.Days
                     selisih_jam = lama.Hours
                     selisih_menit = lama.Minutes
-                    Dim c As Object
+                    Dim menit As Object
                     If selisih_menit < 0 Then
-                        c = 60 + selisih_menit
+                        menit = 60 + selisih_menit
                     Else
-                        c = selisih_menit
+                        menit = selisih_menit
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(selisih_hari & " hari, " & selisih_jam & " jam, " & c & " menit.")
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(selisih_hari & " hari, " & selisih_jam & " jam, " & menit & " menit.")
 
 
                     .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)
@@ -441,13 +441,13 @@ Public Class fRptDaftarAmbil
                     selisih_hari = lama.Days
                     selisih_jam = lama.Hours
                     selisih_menit = lama.Minutes
-                    Dim c As Object
+                    Dim menit As Object
                     If selisih_menit < 0 Then
-                        c = 60 + selisih_menit
+                        menit = 60 + selisih_menit
                     Else
-                        c = selisih_menit
+                        menit = selisih_menit
                     End If
-                    .Item(ListView1.Items.Count - 1).SubItems.Add(selisih_hari & " hari, " & selisih_jam & " jam, " & c & " menit.")
+                    .Item(ListView1.Items.Count - 1).SubItems.Add(selisih_hari & " hari, " & selisih_jam & " jam, " & menit & " menit.")
 
 
                     .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)
@@ -515,13 +515,13 @@ Public Class fRptDaftarAmbil
                         selisih_hari = lama.Days
                         selisih_jam = lama.Hours
                         selisih_menit = lama.Minutes
-                        Dim c As Object
+                        Dim menit As Object
                         If selisih_menit < 0 Then
-                            c = 60 + selisih_menit
+                            menit = 60 + selisih_menit
                         Else
-                            c = selisih_menit
+                            menit = selisih_menit
                         End If
-                        .Item(ListView1.Items.Count - 1).SubItems.Add(selisih_hari & " hari, " & selisih_jam & " jam, " & c & " menit.")
+                        .Item(ListView1.Items.Count - 1).SubItems.Add(selisih_hari & " hari, " & selisih_jam & " jam, " & menit & " menit.")
 
 
                         .Item(ListView1.Items.Count - 1).SubItems.Add(rs.Fields(6).Value)

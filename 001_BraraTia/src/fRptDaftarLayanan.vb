@@ -2,7 +2,7 @@
 ''' This form lists services, filters them by name and opens the service report.
 ''' </summary>
 Public Class fRptDaftarLayanan
-    Private Str As String
+    Private StrCari As String
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
     End Sub
@@ -35,7 +35,7 @@ Public Class fRptDaftarLayanan
             .Items.Add("Semua")
             .Items.Add("Nama Layanan")
         End With
-        Str = ""
+        StrCari = ""
         ' Setting the index raises SelectedIndexChanged, which also disables and clears the text
         ' box.
         ComboBox1.SelectedIndex = 0
@@ -121,7 +121,7 @@ Public Class fRptDaftarLayanan
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' The % on both sides makes this a "contains" match. An empty box (always so under
         ' "Semua") matches every service.
-        Str = "%" & TextBox1.Text & "%"
+        StrCari = "%" & TextBox1.Text & "%"
         Select Case ComboBox1.SelectedIndex
             Case -1
                 MsgBox("Kategori Pencarian Belum Diisi!", MsgBoxStyle.Information, "Informasi")
@@ -136,9 +136,9 @@ Public Class fRptDaftarLayanan
         Dim Cmd As New ADODB.Command
         Cmd.ActiveConnection = cn
         Cmd.CommandText = "select l.id_layanan, l.nm_layanan, l.keterangan, k.nm_kategori, s.nm_satuan, l.harga_jual from layanan l,kategori k, satuan s where l.id_kategori=k.id_kategori and l.id_satuan=s.id_satuan and l.nm_layanan like ? order by l.id_layanan"
-        ' Str is always at least "%%" after a search, so the size is its length ("cuci" gives
-        ' "%cuci%", size 6). The Max keeps the size at one or more if Str is ever empty.
-        Cmd.Parameters.Append(Cmd.CreateParameter("nm_layanan", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(Len(Str), 1), Str))
+        ' StrCari is always at least "%%" after a search, so the size is its length ("cuci" gives
+        ' "%cuci%", size 6). The Max keeps the size at one or more if StrCari is ever empty.
+        Cmd.Parameters.Append(Cmd.CreateParameter("nm_layanan", ADODB.DataTypeEnum.adVarChar, ADODB.ParameterDirectionEnum.adParamInput, Math.Max(Len(StrCari), 1), StrCari))
         rs = New ADODB.Recordset
         rs.Open(Cmd, , ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
     End Sub
@@ -207,23 +207,23 @@ Public Class fRptDaftarLayanan
     End Sub
     Private Sub CetakSemua()
         Dim ReportLayanan As New CetakDaftarLayanan
-        Dim fLayanan As New fCetakDataLayanan
-        fLayanan.CrDaftarLayanan.ReportSource = ReportLayanan
+        Dim frmCetakDataLayanan As New fCetakDataLayanan
+        frmCetakDataLayanan.CrDaftarLayanan.ReportSource = ReportLayanan
         ReportLayanan.SetDatabaseLogon("", "DB_PASSWORD")
         ' The viewer opens as a non-modal child of the main window, so this form stays usable.
-        fLayanan.MdiParent = fUtama
-        fLayanan.Show()
+        frmCetakDataLayanan.MdiParent = fUtama
+        frmCetakDataLayanan.Show()
     End Sub
     Private Sub CetakBerdasarNama()
         Dim ReportLayanan As New CetakDaftarLayanan
-        Dim fLayanan As New fCetakDataLayanan
-        fLayanan.CrDaftarLayanan.ReportSource = ReportLayanan
+        Dim frmCetakDataLayanan As New fCetakDataLayanan
+        frmCetakDataLayanan.CrDaftarLayanan.ReportSource = ReportLayanan
         ReportLayanan.SetDatabaseLogon("", "DB_PASSWORD")
         ' Crystal uses * as its LIKE wildcard, and each single quote is doubled to stay inside the
         ' string literal (O'Neil becomes 'O''Neil'). This reads the current text box, not the last
-        ' searched Str, so editing after a search prints a different set than the list shows.
-        fLayanan.CrDaftarLayanan.SelectionFormula = "{qDaftarLayanan.nm_layanan} like '*" & Replace(TextBox1.Text, "'", "''") & "*'"
-        fLayanan.MdiParent = fUtama
-        fLayanan.Show()
+        ' searched StrCari, so editing after a search prints a different set than the list shows.
+        frmCetakDataLayanan.CrDaftarLayanan.SelectionFormula = "{qDaftarLayanan.nm_layanan} like '*" & Replace(TextBox1.Text, "'", "''") & "*'"
+        frmCetakDataLayanan.MdiParent = fUtama
+        frmCetakDataLayanan.Show()
     End Sub
 End Class

@@ -70,10 +70,10 @@ Public Class fSetup
                 dFile = Pathfile.Substring(StrAsal.Length + 1)  'untuk ambil nama file dari string Path
                 System.IO.File.Copy(System.IO.Path.Combine(StrAsal, dFile), System.IO.Path.Combine(StrTarget, dFile), True)
             Next
-        Catch dgfe As System.Exception
+        Catch ex As System.Exception
             ' A missing folder, a denied or a locked file stops the steps, and the message says why.
             Timer1.Stop() : Button1.Text = "Selesai" : Button1.Enabled = True
-            MsgBox(dgfe.Message)
+            MsgBox(ex.Message)
         End Try
     End Sub
 
