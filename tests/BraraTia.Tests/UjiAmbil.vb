@@ -1,4 +1,4 @@
-''' <summary>Job 10: an order picked in fDaftarOrder, paid in full, saved and its receipt printed.</summary>
+''' <summary>An order picked in fDaftarOrder, paid in full, saved and its receipt printed.</summary>
 Public Class UjiAmbil
     Inherits Uji
 

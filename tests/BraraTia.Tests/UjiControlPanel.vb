@@ -1,4 +1,4 @@
-''' <summary>Jobs 13 to 17: database setting, backup, restore, reset and the company.</summary>
+''' <summary>Database setting, backup, restore, reset and the company.</summary>
 Public Class UjiControlPanel
     Inherits Uji
 

@@ -1,4 +1,4 @@
-''' <summary>Hak Cipta and the reports of jobs 18 to 22: list, each search, and each Cetak to the viewer.</summary>
+''' <summary>Hak Cipta and the reports: list, each search, and each Cetak to the viewer.</summary>
 Public Class UjiLaporan
     Inherits Uji
 

@@ -1,4 +1,4 @@
-''' <summary>Jobs 1 to 4: the start, the first run, login and logout, and the menu access.</summary>
+''' <summary>The start, the first run, login and logout, and the menu access.</summary>
 Public Class UjiLogin
     Inherits Uji
 

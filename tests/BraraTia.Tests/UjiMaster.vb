@@ -1,4 +1,4 @@
-''' <summary>Jobs 5 to 8: the master data forms, opened from their menus.</summary>
+''' <summary>The master data forms, opened from their menus.</summary>
 Public Class UjiMaster
     Inherits Uji
 

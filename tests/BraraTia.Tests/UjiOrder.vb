@@ -1,4 +1,4 @@
-''' <summary>Job 9: a new order, its customer picked in fDaftarPelanggan, saved and printed.</summary>
+''' <summary>A new order, its customer picked in fDaftarPelanggan, saved and printed.</summary>
 Public Class UjiOrder
     Inherits Uji
 

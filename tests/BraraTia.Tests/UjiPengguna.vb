@@ -1,4 +1,4 @@
-''' <summary>Jobs 11 and 12: User Management's rename and status, and Ubah Password.</summary>
+''' <summary>User Management's rename and status, and Ubah Password.</summary>
 Public Class UjiPengguna
     Inherits Uji
 

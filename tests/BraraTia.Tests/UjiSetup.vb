@@ -1,4 +1,4 @@
-''' <summary>Job 23: the installer copies the package, makes the shortcuts, and Selesai closes it.</summary>
+''' <summary>The installer copies the package, makes the shortcuts, and Selesai closes it.</summary>
 Public Class UjiSetup
     Inherits Uji
 
