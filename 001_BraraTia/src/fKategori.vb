@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class fKategori
     Protected Tabel As String = "kategori", Judul As String = "Kategori"
-    Private idKategori As Integer
+    Private idTerpilih As Integer
 
     Private Sub fKategori_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         With ListView1.Columns
@@ -17,7 +17,7 @@ Public Class fKategori
 
     Private Sub IsiDaftar()
         ListView1.Items.Clear()
-        idKategori = 0
+        idTerpilih = 0
         TextBox1.Text = ""
         Call Koneksi()
         rs = New ADODB.Recordset
@@ -38,7 +38,7 @@ Public Class fKategori
     End Sub
 
     Private Sub ListView1_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ListView1.Click
-        idKategori = ListView1.FocusedItem.SubItems(1).Text
+        idTerpilih = ListView1.FocusedItem.SubItems(1).Text
         TextBox1.Text = ListView1.FocusedItem.SubItems(0).Text
     End Sub
 
@@ -51,10 +51,10 @@ Public Class fKategori
 
     ''' <summary>Ubah and Hapus work on the row clicked last, opened by its id.</summary>
     Private Function BukaTerpilih() As Boolean
-        If idKategori = 0 Then MsgBox("Pilih dulu datanya pada daftar!", MsgBoxStyle.Information, "Informasi") : Return False
+        If idTerpilih = 0 Then MsgBox("Pilih dulu datanya pada daftar!", MsgBoxStyle.Information, "Informasi") : Return False
         Call Koneksi()
         rs = New ADODB.Recordset
-        rs.Open(Perintah("Select * From " & Tabel & " Where id_" & Tabel & "=?", idKategori), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
+        rs.Open(Perintah("Select * From " & Tabel & " Where id_" & Tabel & "=?", idTerpilih), , ADODB.CursorTypeEnum.adOpenStatic, ADODB.LockTypeEnum.adLockOptimistic)
         Return True
     End Function
 

@@ -114,9 +114,9 @@ Public Class fRptDaftarPelanggan
         PrintDaftarPelanggan()
     End Sub
     Private Sub PrintDaftarPelanggan()
-        ' SelectedIndex - -1 is SelectedIndex + 1, so no selection (-1) gives 0, "Semua" gives 1,
+        ' SelectedIndex + 1 counts from 0: no selection (-1) gives 0, "Semua" gives 1,
         ' "Nama Pelanggan" gives 2 and "Alamat Pelanggan" gives 3.
-        Select Case ComboBox1.SelectedIndex - -1
+        Select Case ComboBox1.SelectedIndex + 1
             Case 0
                 MsgBox("Anda belum memilih kategori pencarian!", MsgBoxStyle.Information, "Informasi")
                 ComboBox1.Focus()
@@ -182,7 +182,7 @@ Public Class fRptDaftarPelanggan
         ' The % signs give a contains-match with LIKE. The value is passed as a parameter through
         ' BuatPerintahCari rather than joined into the SQL.
         StrCari = "%" & TextBox1.Text & "%"
-        Select Case ComboBox1.SelectedIndex - -1
+        Select Case ComboBox1.SelectedIndex + 1
             Case 0
                 MsgBox("Kategori Pencarian Belum Diisi!", MsgBoxStyle.Information, "Informasi")
                 ComboBox1.Focus()
@@ -295,7 +295,7 @@ Public Class fRptDaftarPelanggan
     End Sub
 
     Private Sub TextBox1_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TextBox1.KeyPress
-        ' 13 is the Enter key, so pressing Enter in the keyword box runs the search.
+        ' Pressing Enter in the keyword box runs the search.
         If Asc(e.KeyChar) = Keys.Enter Then
             Button1.PerformClick()
         End If
@@ -308,7 +308,7 @@ Public Class fRptDaftarPelanggan
     End Sub
 
     Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
-        Select Case ComboBox1.SelectedIndex - -1
+        Select Case ComboBox1.SelectedIndex + 1
             Case 0
                 TextBox1.Enabled = False
                 Button1.Enabled = False
