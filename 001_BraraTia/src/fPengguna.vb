@@ -226,7 +226,7 @@ Public Class fPengguna
 
     Private nm_user_status As String
 
-    Private Sub UbahStatusNonAktifToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mSatus.Click
+    Private Sub mSatus_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mSatus.Click
         ' Opening the menu with no focused row does nothing.
         If ListView1.FocusedItem Is Nothing Then Exit Sub
         id_user_status = ListView1.FocusedItem.SubItems(2).Text

@@ -1,5 +1,5 @@
 Public Class fUtama
-    Private Sub KeluarToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mKeluar.Click
+    Private Sub mKeluar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mKeluar.Click
         ' The menu caption doubles as the login flag: "&Logout" means a user is signed in, and
         ' closing is refused until they sign out.
         If mLogin.Text = "&Logout" Then
@@ -230,7 +230,7 @@ hell:
         fAboutMe.ShowDialog()
     End Sub
 
-    Private Sub SettingPerusahaanToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mPerusahaan.Click
+    Private Sub mPerusahaan_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mPerusahaan.Click
         AksesMenu = "Setting Perusahaan"
         Call ModulAksesMenu(fPerusahaan)
     End Sub
